@@ -1,0 +1,3 @@
+Public Interface INamed
+    ReadOnly Property Name As String
+End Interface
