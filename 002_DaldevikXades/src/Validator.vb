@@ -11,6 +11,7 @@ Imports SecureBlackbox.X509
 
 
 Public Class Validator
+    Implements IValidator
 
     Private Shared ReadOnly Initialized As Boolean
     Private Const TimestampServer As String = "http://tsa.starfieldtech.com/"
@@ -70,7 +71,7 @@ Public Class Validator
     End Function
 
 
-    Public Function UpgradeSignature(ByVal srcFile As String, ByRef result As String, ByRef errorCode As Integer) As Boolean
+    Public Function UpgradeSignature(ByVal srcFile As String, ByRef result As String, ByRef errorCode As Integer) As Boolean Implements IValidator.UpgradeSignature
         Try
 
             _srcFile = srcFile
@@ -520,7 +521,7 @@ Public Class Validator
     End Function
 
 
-    Public Function ValidateSignature(ByVal srcFile As String, ByRef result As String, ByRef errorCode As Integer) As Boolean
+    Public Function ValidateSignature(ByVal srcFile As String, ByRef result As String, ByRef errorCode As Integer) As Boolean Implements IValidator.ValidateSignature
         Try
             _srcFile = srcFile
 
@@ -924,7 +925,7 @@ Public Class Validator
     End Function
 
 
-    Public Function RemoveSignature(ByVal srcFile As String, ByVal destFile As String, ByRef result As String, ByRef errorCode As Integer) As Boolean
+    Public Function RemoveSignature(ByVal srcFile As String, ByVal destFile As String, ByRef result As String, ByRef errorCode As Integer) As Boolean Implements IValidator.RemoveSignature
         Try
             _srcFile = srcFile
             _destFile = destFile
