@@ -1,7 +1,12 @@
+Imports System.IO
 Imports System.Net
 Imports System.Reflection
 Imports System.Runtime.Serialization
+Imports System.Security.Cryptography.X509Certificates
 Imports System.Threading
+Imports System.Windows.Forms
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Tests begin behind the licence check: the objects are made without their constructors, and
 ' Validator gets the one field that its constructor sets after the check.
@@ -16,6 +21,58 @@ Friend Module BehindTheLicence
         GetType(Daldevik.Xades.Validator).GetField("_certificateValidator", BindingFlags.NonPublic Or BindingFlags.Instance) _
             .SetValue(validator, New SBCertValidator.TElX509CertificateValidator)
         Return DirectCast(validator, Daldevik.Xades.IValidator)
+    End Function
+
+    Private _certificate As X509Certificate2
+
+    Private Sub Run(command As String, arguments As String)
+        Using process = Diagnostics.Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            process.StandardOutput.ReadToEnd()
+            process.WaitForExit()
+            If process.ExitCode <> 0 Then
+                Throw New Exception(command & " failed: " & process.StandardError.ReadToEnd())
+            End If
+        End Using
+    End Sub
+
+    ' A self-signed certificate with its private key in the personal store, put there as a user does (openssl, certmgr).
+    Function TestCertificate() As X509Certificate2
+        If _certificate Is Nothing Then
+            Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+            Dim file = Function(name As String) Path.Combine(folder, name)
+            Run("openssl", String.Format("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""/CN=Daldevik Test Signer {2}"" -keyout {0} -out {1}", file("key.pem"), file("cert.pem"), Path.GetFileName(folder)))
+            Run("openssl", String.Format("pkcs12 -export -inkey {0} -in {1} -out {2} -passout pass:secret -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1", file("key.pem"), file("cert.pem"), file("cert.pfx")))
+            Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("cert.pem"), file("cert.cer")))
+            Run("certmgr", "-importKey -c -p secret My " & file("cert.pfx"))
+            Run("certmgr", "-add -c My " & file("cert.cer"))
+            _certificate = New X509Certificate2(file("cert.cer"))
+        End If
+        Return _certificate
+    End Function
+
+    ' Picks the certificate in the dialog that Signer shows, as a user does: selects its row and presses OK (or Cancel).
+    Sub PickInDialog(certificate As X509Certificate2, Optional pressOk As Boolean = True)
+        Dim clock As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler clock.Tick, Sub()
+                                   For Each form As Form In Application.OpenForms
+                                       Dim list = form.Controls.OfType(Of ListView).FirstOrDefault()
+                                       If list Is Nothing Then Continue For
+                                       clock.Stop()
+                                       For Each item As ListViewItem In list.Items
+                                           item.Selected = DirectCast(item.Tag, X509Certificate2).Thumbprint = certificate.Thumbprint
+                                       Next
+                                       Dim buttons = form.Controls.OfType(Of FlowLayoutPanel).First().Controls.OfType(Of Button)
+                                       buttons.First(Function(b) b.Text = If(pressOk, "OK", "Cancel")).PerformClick()
+                                       Exit For
+                                   Next
+                               End Sub
+        clock.Start()
+    End Sub
+
+    ' Signs the file with the test certificate picked in the dialog; returns Sign's answer.
+    Function SignPicked(source As String, destination As String, ByRef result As String) As Boolean
+        PickInDialog(TestCertificate())
+        Return NewSigner().Sign(source, destination, result)
     End Function
 
     ' Serves the given paths on 127.0.0.1 (404 for any other) until the returned listener is closed.

@@ -162,6 +162,7 @@ Namespace SBCertValidator
         rcpCheckBoth
     End Enum
 
+    ' Builds the chain with X509Chain from the certificate, the given storage and the known and trusted certificates.
     Public Class TElX509CertificateValidator
         Public Property OfflineMode As Boolean
         Public Property MandatoryRevocationCheck As Boolean
@@ -177,24 +178,31 @@ Namespace SBCertValidator
         Public Property ImplicitlyTrustSelfSignedCertificates As Boolean
         Public Property IgnoreSystemTrust As Boolean
 
+        Private ReadOnly _trusted As New List(Of X509Certificate2)
+        Private ReadOnly _known As New List(Of X509Certificate2)
+        Private ReadOnly _knownCRLs As New List(Of SBCRL.TElCertificateRevocationList)
+        Private ReadOnly _knownOCSPResponses As New List(Of SBOCSPClient.TElOCSPResponse)
+
         Public Sub ClearTrustedCertificates()
-            Throw New NotSupportedException()
+            _trusted.Clear()
         End Sub
 
         Public Sub ClearKnownCertificates()
-            Throw New NotSupportedException()
+            _known.Clear()
         End Sub
 
         Public Sub ClearKnownCRLs()
-            Throw New NotSupportedException()
+            _knownCRLs.Clear()
         End Sub
 
         Public Sub ClearKnownOCSPResponses()
-            Throw New NotSupportedException()
+            _knownOCSPResponses.Clear()
         End Sub
 
         Public Sub AddKnownCertificates(ByVal storage As SBCustomCertStorage.TElCustomCertStorage)
-            Throw New NotSupportedException()
+            For i = 0 To storage.Count - 1
+                _known.Add(storage.Certificates(i).Certificate)
+            Next
         End Sub
 
         Public Sub AddKnownCRLs(ByVal storage As SBCRLStorage.TElMemoryCRLStorage)
@@ -202,13 +210,48 @@ Namespace SBCertValidator
         End Sub
 
         Public Sub AddKnownOCSPResponses(ByVal response As SBOCSPClient.TElOCSPResponse)
-            Throw New NotSupportedException()
+            _knownOCSPResponses.Add(response)
         End Sub
 
+        Private Shared Function IsSelfIssued(ByVal certificate As X509Certificate2) As Boolean
+            Return certificate.SubjectName.RawData.SequenceEqual(certificate.IssuerName.RawData)
+        End Function
+
+        ' The validity at the given moment, and the reason bits of SignerUtils.X509ReasonToString.
         Public Sub Validate(ByVal certificate As SBX509.TElX509Certificate, ByVal additionalCertificates As SBCustomCertStorage.TElCustomCertStorage,
                             ByVal completeChainValidation As Boolean, ByVal resetCertificateCache As Boolean, ByVal validityMoment As Date,
                             ByRef validity As SBX509.TSBCertificateValidity, ByRef reason As Integer)
-            Throw New NotSupportedException()
+            Dim subject = certificate.Certificate
+            reason = 0
+            If validityMoment < subject.NotBefore.ToUniversalTime() Then
+                reason = reason Or 4
+            ElseIf validityMoment > subject.NotAfter.ToUniversalTime() Then
+                reason = reason Or 8
+            End If
+            If IsSelfIssued(subject) Then
+                Dim trusted = ImplicitlyTrustSelfSignedCertificates OrElse _trusted.Any(Function(c) c.RawData.SequenceEqual(subject.RawData))
+                validity = If(reason <> 0, SBX509.TSBCertificateValidity.cvInvalid, If(trusted, SBX509.TSBCertificateValidity.cvOk, SBX509.TSBCertificateValidity.cvSelfSigned))
+                Return
+            End If
+
+            Dim chain As New X509Chain
+            chain.ChainPolicy.RevocationMode = X509RevocationMode.NoCheck
+            chain.ChainPolicy.VerificationTime = validityMoment.ToLocalTime()
+            chain.ChainPolicy.VerificationFlags = X509VerificationFlags.AllowUnknownCertificateAuthority
+            chain.ChainPolicy.ExtraStore.AddRange(_known.Concat(_trusted).ToArray())
+            If additionalCertificates IsNot Nothing Then
+                For i = 0 To additionalCertificates.Count - 1
+                    chain.ChainPolicy.ExtraStore.Add(additionalCertificates.Certificates(i).Certificate)
+                Next
+            End If
+            chain.Build(subject)
+            Dim root = chain.ChainElements(chain.ChainElements.Count - 1).Certificate
+            If Not IsSelfIssued(root) Then
+                reason = reason Or 32
+            ElseIf Not _trusted.Any(Function(c) c.RawData.SequenceEqual(root.RawData)) AndAlso (IgnoreSystemTrust OrElse Not New X509Chain With {.ChainPolicy = New X509ChainPolicy With {.RevocationMode = X509RevocationMode.NoCheck}}.Build(subject)) Then
+                reason = reason Or 32
+            End If
+            validity = If(reason = 0, SBX509.TSBCertificateValidity.cvOk, SBX509.TSBCertificateValidity.cvInvalid)
         End Sub
     End Class
 End Namespace

@@ -1,9 +1,16 @@
-' Stand-in for SecureBlackbox (stubs/SecureBlackbox): XAdES (SBXMLAdES, SBXMLAdESIntf).
+' Stand-in for SecureBlackbox (stubs/SecureBlackbox): XAdES (SBXMLAdES, SBXMLAdESIntf), written here
+' since no served package does it: the qualifying properties of an XML signature, its forms and checks.
+Imports System.Globalization
+Imports System.Numerics
+Imports System.Xml
+Imports SBXMLSig.DSig
 
 Namespace SBXMLAdES
     Public Module Unit
+        Private ReadOnly FormNames As String() = {"Unknown", "XAdES", "XAdES-BES", "XAdES-EPES", "XAdES-T", "XAdES-C", "XAdES-X", "XAdES-X-L", "XAdES-A"}
+
         Public Function XAdESFormToString(ByVal form As Integer) As String
-            Throw New NotSupportedException()
+            Return If(form > 0 AndAlso form < FormNames.Length, FormNames(form), FormNames(0))
         End Function
     End Module
 
@@ -96,6 +103,8 @@ Namespace SBXMLAdESIntf
     Public Class TElXAdESProcessor
         Implements IDisposable
 
+        Friend Const XadesNs As String = "http://uri.etsi.org/01903/v1.3.2#"
+
         Public Property XAdESVersion As Integer
         Public Property XAdESForm As Integer
         Public Property IgnoreChainValidationErrors As Boolean
@@ -112,9 +121,43 @@ Namespace SBXMLAdESIntf
         Public Property SigningCertificates As SBCustomCertStorage.TElCustomCertStorage
         Public Property SigningTime As Date
 
+        ' Fills in the structures; Write puts them into the signature.
         Public Sub Generate()
-            Throw New NotSupportedException()
+            If SigningCertificates Is Nothing OrElse SigningCertificates.Count = 0 Then
+                Throw New InvalidOperationException("No signing certificate.")
+            End If
+            QualifyingProperties = New TElXAdESQualifyingProperties With {.XAdESPrefix = "xades"}
         End Sub
+
+        ' Writes the qualifying properties into the signature's ds:Object; returns the SignedProperties element.
+        Friend Function Write(ByVal dsObject As XmlElement, ByVal signatureId As String) As XmlElement
+            If QualifyingProperties Is Nothing Then
+                Generate()
+            End If
+            Dim prefix = QualifyingProperties.XAdESPrefix
+            Dim properties = AddElement(dsObject, prefix, "QualifyingProperties", XadesNs)
+            properties.SetAttribute("xmlns:" & prefix, XadesNs)
+            properties.SetAttribute("Target", "#" & signatureId)
+            Dim signed = AddElement(properties, prefix, "SignedProperties", XadesNs)
+            signed.SetAttribute("Id", "SignedProperties-" & SBRandom.SBRndGenerate(0).ToString())
+            Dim signatureProperties = AddElement(signed, prefix, "SignedSignatureProperties", XadesNs)
+            AddElement(signatureProperties, prefix, "SigningTime", XadesNs, SigningTime.ToString("yyyy-MM-dd'T'HH:mm:ss'Z'", CultureInfo.InvariantCulture))
+            Dim certificate = SigningCertificates.Certificates(0).Certificate
+            Dim cert = AddElement(AddElement(signatureProperties, prefix, "SigningCertificate", XadesNs), prefix, "Cert", XadesNs)
+            Dim certDigest = AddElement(cert, prefix, "CertDigest", XadesNs)
+            AddDs(certDigest, "DigestMethod").SetAttribute("Algorithm", Sha256Uri)
+            AddDs(certDigest, "DigestValue", Convert.ToBase64String(Digest(Sha256Uri, certificate.RawData)))
+            Dim issuerSerial = AddElement(cert, prefix, "IssuerSerial", XadesNs)
+            AddDs(issuerSerial, "X509IssuerName", certificate.Issuer)
+            AddDs(issuerSerial, "X509SerialNumber", BigInteger.Parse("0" & certificate.SerialNumber, NumberStyles.HexNumber).ToString())
+            If XAdESForm = 3 Then
+                Dim policy = AddElement(AddElement(AddElement(signatureProperties, prefix, "SignaturePolicyIdentifier", XadesNs), prefix, "SignaturePolicyId", XadesNs), prefix, "SigPolicyId", XadesNs)
+                Dim identifier = AddElement(policy, prefix, "Identifier", XadesNs)
+                identifier.SetAttribute("Qualifier", If(PolicyId.SigPolicyId.IdentifierQualifier = 1, "OIDAsURI", "OIDAsURN"))
+                AddElement(policy, prefix, "Description", XadesNs, PolicyId.SigPolicyId.Description)
+            End If
+            Return signed
+        End Function
     End Class
 
     Public Delegate Sub TSBXAdESBeforeCertificateValidateEvent(ByVal sender As Object, ByVal certificate As SBX509.TElX509Certificate, ByVal validator As SBCertValidator.TElX509CertificateValidator)
@@ -147,8 +190,41 @@ Namespace SBXMLAdESIntf
         Public Event OnRetrieveCRL As TSBXAdESRetrieveCRLEvent
         Public Event OnRetrieveOCSPResponse As TSBXAdESRetrieveOCSPResponseEvent
 
+        Private _properties As XmlElement
+        Private _verifier As SBXMLSig.TElXMLVerifier
+
+        ' Reads the qualifying properties of a loaded signature, and its form from what they hold.
+        Friend Sub Read(ByVal signature As XmlElement, ByVal verifier As SBXMLSig.TElXMLVerifier)
+            _verifier = verifier
+            _properties = signature.GetElementsByTagName("QualifyingProperties", XadesNs).OfType(Of XmlElement).FirstOrDefault()
+            QualifyingProperties = Nothing
+            XAdESForm = 0
+            If _properties Is Nothing Then
+                Return
+            End If
+            QualifyingProperties = New TElXAdESQualifyingProperties With {.XAdESPrefix = _properties.Prefix}
+            XAdESForm = If(Has("SignaturePolicyIdentifier"), 3, If(Has("SignedProperties"), 2, 1))
+        End Sub
+
+        Private Function Has(ByVal localName As String) As Boolean
+            Return _properties.GetElementsByTagName(localName, XadesNs).Count > 0
+        End Function
+
+        ' Checks that the signed properties are signed and name the signer's certificate.
         Public Function Validate(ByRef reasons As Integer) As TSBXAdESValidity
-            Throw New NotSupportedException()
+            reasons = 0
+            Dim signed = _properties.GetElementsByTagName("SignedProperties", XadesNs).OfType(Of XmlElement).FirstOrDefault()
+            If signed Is Nothing OrElse Not _verifier.References.Any(Function(r) r.URI = "#" & signed.GetAttribute("Id")) Then
+                reasons = reasons Or 2
+            End If
+            Dim certDigest = _properties.GetElementsByTagName("CertDigest", XadesNs).OfType(Of XmlElement).FirstOrDefault()
+            If certDigest Is Nothing Then
+                reasons = reasons Or 4
+            ElseIf _verifier.SignerCertificate Is Nothing OrElse Not SBUtils.CompareContent(Convert.FromBase64String(Child(certDigest, "DigestValue").InnerText),
+                    Digest(Child(certDigest, "DigestMethod").GetAttribute("Algorithm"), _verifier.SignerCertificate.CertificateBinary)) Then
+                reasons = reasons Or 32
+            End If
+            Return If(reasons = 0, TSBXAdESValidity.xsvValid, TSBXAdESValidity.xsvInvalid)
         End Function
 
         Public Function AddSignatureTimestamp(ByVal tspClient As SBHTTPTSPClient.TElHTTPTSPClient) As Integer

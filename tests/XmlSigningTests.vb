@@ -1,0 +1,121 @@
+Imports System.IO
+Imports System.Text
+Imports System.Xml
+
+' Jobs X1, X4 and X8: signing an XML file, validating it and removing its signature.
+Public Class XmlSigningTests
+    Implements IDisposable
+
+    Private Const Records As String = "<records>" & vbLf & "  <record><name>Alpha</name><amount>10</amount></record>" & vbLf &
+        "  <record><name>Beta</name><amount>20</amount></record>" & vbLf & "</records>"
+    Private Const DsNs As String = "http://www.w3.org/2000/09/xmldsig#"
+    Private ReadOnly _folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Private Function Write(name As String, content As String) As String
+        Dim file = Path.Combine(_folder, name)
+        IO.File.WriteAllText(file, content)
+        Return file
+    End Function
+
+    Private Function Signed(Optional content As String = Records) As String
+        Dim result As String = Nothing
+        Dim source = Write("records.xml", content)
+        Dim destination = Path.Combine(_folder, "signed.xml")
+        Assert.True(SignPicked(source, destination, result), result)
+        Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
+        Return destination
+    End Function
+
+    Private Shared Function Validate(file As String) As Tuple(Of String, Integer)
+        Dim result As String = Nothing
+        Dim code As Integer = -1
+        NewValidator().ValidateSignature(file, result, code)
+        Return Tuple.Create(result, code)
+    End Function
+
+    <Fact>
+    Public Sub X1_SignWritesAnEnvelopedXadesSignature()
+        Dim destination = Signed()
+        Assert.Equal(Records, IO.File.ReadAllText(Path.Combine(_folder, "records.xml")))
+        Dim doc As New XmlDocument With {.PreserveWhitespace = True}
+        doc.Load(destination)
+        Dim signatures = doc.GetElementsByTagName("Signature", DsNs)
+        Assert.Equal(1, signatures.Count)
+        Assert.Same(doc.DocumentElement, signatures(0).ParentNode)
+        Assert.Equal(2, doc.GetElementsByTagName("record").Count)
+        Assert.Equal(1, doc.GetElementsByTagName("SignedProperties", "http://uri.etsi.org/01903/v1.3.2#").Count)
+        Dim text = IO.File.ReadAllText(destination)
+        Assert.Contains(vbLf & vbTab & "<ds:SignedInfo>", text)
+        Assert.Contains(vbLf & vbTab & vbTab & "<ds:Reference", text)
+        For Each line In doc.GetElementsByTagName("SignatureValue", DsNs)(0).InnerText.Split(ChrW(10))
+            Assert.InRange(line.Trim().Length, 0, 64)
+        Next
+        Assert.Equal(Tuple.Create("Signature is valid.", 0), Validate(destination))
+    End Sub
+
+    <Fact>
+    Public Sub X4_TamperedDocumentsAndNoSignatureAreRefused()
+        Dim destination = Signed()
+        Dim text = IO.File.ReadAllText(destination)
+        Dim tampered = Write("tampered.xml", text.Replace("<name>Beta</name>", "<name>Beto</name>"))
+        Assert.Equal(Tuple.Create("Signature References validation failed.", 7), Validate(tampered))
+
+        Dim doc As New XmlDocument With {.PreserveWhitespace = True}
+        doc.LoadXml(text)
+        Dim value = doc.GetElementsByTagName("SignatureValue", DsNs)(0)
+        Dim bytes = Convert.FromBase64String(value.InnerText)
+        bytes(10) = bytes(10) Xor CByte(1)
+        value.InnerText = Convert.ToBase64String(bytes)
+        Dim forged = Path.Combine(_folder, "forged.xml")
+        doc.Save(forged)
+        Assert.Equal(Tuple.Create("Failed to validate signature using a key from KeyInfo element.", 121), Validate(forged))
+
+        Assert.Equal(5, Validate(Write("plain.xml", Records)).Item2)
+        Assert.Equal(Tuple.Create("File is corrupted. Please resubmit.", 22), Validate(Write("broken.xml", "not xml at all")))
+    End Sub
+
+    <Fact>
+    Public Sub X8_RemoveSignatureWritesTheRecordsBack()
+        Dim destination = Signed()
+        Dim removed = Path.Combine(_folder, "removed.xml")
+        Dim result As String = Nothing
+        Dim code As Integer = -1
+        Assert.True(NewValidator().RemoveSignature(destination, removed, result, code))
+        Assert.Equal(Tuple.Create("Signature removed.", 0), Tuple.Create(result, code))
+        Dim text = IO.File.ReadAllText(removed)
+        Assert.DoesNotContain("Signature", text)
+        Assert.Contains("<record><name>Beta</name><amount>20</amount></record>", text)
+
+        Assert.False(NewValidator().RemoveSignature(Write("plain.xml", Records), removed, result, code))
+        Assert.Equal(21, code)
+    End Sub
+
+    <Fact>
+    Public Sub X1_CancelInTheDialogSignsNothing()
+        Dim result As String = Nothing
+        PickInDialog(TestCertificate(), pressOk:=False)
+        Assert.False(NewSigner().Sign(Write("records.xml", Records), Path.Combine(_folder, "signed.xml"), result))
+        Assert.Equal("No certicate selected.", result)
+        Assert.False(IO.File.Exists(Path.Combine(_folder, "signed.xml")))
+    End Sub
+
+    <Fact>
+    Public Sub X1_DocumentTypeIsFetchedBeforeSigning()
+        Dim baseUrl As String = Nothing
+        Dim dtd = Encoding.UTF8.GetBytes("<!ELEMENT records (record*)><!ELEMENT record (name, amount)>")
+        Using server = Serve(New Dictionary(Of String, Byte()) From {{"/records.dtd", dtd}}, baseUrl)
+            Dim destination = Signed("<!DOCTYPE records SYSTEM """ & baseUrl & "records.dtd"">" & vbLf & Records)
+            Assert.Equal(Tuple.Create("Signature is valid.", 0), Validate(destination))
+
+            Dim result As String = Nothing
+            PickInDialog(TestCertificate())
+            Dim source = Write("missing.xml", "<!DOCTYPE records SYSTEM """ & baseUrl & "missing.dtd"">" & vbLf & Records)
+            Assert.False(NewSigner().Sign(source, Path.Combine(_folder, "missing-signed.xml"), result))
+            Assert.Contains("Failed to retireve data from: " & baseUrl & "missing.dtd", result)
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(_folder, True)
+    End Sub
+End Class
