@@ -23,7 +23,7 @@ Friend Module BehindTheLicence
         Return DirectCast(validator, Daldevik.Xades.IValidator)
     End Function
 
-    Private _certificate As X509Certificate2
+    Private ReadOnly _certificates As New Dictionary(Of Boolean, X509Certificate2)
 
     Private Sub Run(command As String, arguments As String)
         Using process = Diagnostics.Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
@@ -35,19 +35,27 @@ Friend Module BehindTheLicence
         End Using
     End Sub
 
-    ' A self-signed certificate with its private key in the personal store, put there as a user does (openssl, certmgr).
-    Function TestCertificate() As X509Certificate2
-        If _certificate Is Nothing Then
+    ' A certificate with its private key in the personal store, put there as a user does (openssl, certmgr):
+    ' self-signed, or issued by a certificate authority that the store doesn't hold.
+    Function TestCertificate(Optional withUnknownIssuer As Boolean = False) As X509Certificate2
+        If Not _certificates.ContainsKey(withUnknownIssuer) Then
             Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
             Dim file = Function(name As String) Path.Combine(folder, name)
-            Run("openssl", String.Format("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""/CN=Daldevik Test Signer {2}"" -keyout {0} -out {1}", file("key.pem"), file("cert.pem"), Path.GetFileName(folder)))
+            Dim subject = "/CN=Daldevik Test Signer " & Path.GetFileName(folder)
+            If withUnknownIssuer Then
+                Run("openssl", String.Format("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""/CN=Unknown Test CA"" -keyout {0} -out {1}", file("ca.key"), file("ca.pem")))
+                Run("openssl", String.Format("req -new -newkey rsa:2048 -nodes -subj ""{0}"" -keyout {1} -out {2}", subject, file("key.pem"), file("cert.csr")))
+                Run("openssl", String.Format("x509 -req -days 30 -in {0} -CA {1} -CAkey {2} -CAcreateserial -out {3}", file("cert.csr"), file("ca.pem"), file("ca.key"), file("cert.pem")))
+            Else
+                Run("openssl", String.Format("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""{0}"" -keyout {1} -out {2}", subject, file("key.pem"), file("cert.pem")))
+            End If
             Run("openssl", String.Format("pkcs12 -export -inkey {0} -in {1} -out {2} -passout pass:secret -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1", file("key.pem"), file("cert.pem"), file("cert.pfx")))
             Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("cert.pem"), file("cert.cer")))
             Run("certmgr", "-importKey -c -p secret My " & file("cert.pfx"))
             Run("certmgr", "-add -c My " & file("cert.cer"))
-            _certificate = New X509Certificate2(file("cert.cer"))
+            _certificates(withUnknownIssuer) = New X509Certificate2(file("cert.cer"))
         End If
-        Return _certificate
+        Return _certificates(withUnknownIssuer)
     End Function
 
     ' Picks the certificate in the dialog that Signer shows, as a user does: selects its row and presses OK (or Cancel).
@@ -68,12 +76,6 @@ Friend Module BehindTheLicence
                                End Sub
         clock.Start()
     End Sub
-
-    ' Signs the file with the test certificate picked in the dialog; returns Sign's answer.
-    Function SignPicked(source As String, destination As String, ByRef result As String) As Boolean
-        PickInDialog(TestCertificate())
-        Return NewSigner().Sign(source, destination, result)
-    End Function
 
     ' Serves the given paths on 127.0.0.1 (404 for any other) until the returned listener is closed.
     Function Serve(files As Dictionary(Of String, Byte()), ByRef baseUrl As String) As HttpListener

@@ -2,36 +2,46 @@ Imports System.IO
 Imports System.Text
 Imports System.Xml
 
-' Jobs X1, X4 and X8: signing an XML file, validating it and removing its signature.
-Public Class XmlSigningTests
+' A folder of XML files for a test, and the calls that the XML tests make through Signer and Validator.
+Public MustInherit Class XmlFiles
     Implements IDisposable
 
-    Private Const Records As String = "<records>" & vbLf & "  <record><name>Alpha</name><amount>10</amount></record>" & vbLf &
+    Protected Const Records As String = "<records>" & vbLf & "  <record><name>Alpha</name><amount>10</amount></record>" & vbLf &
         "  <record><name>Beta</name><amount>20</amount></record>" & vbLf & "</records>"
-    Private Const DsNs As String = "http://www.w3.org/2000/09/xmldsig#"
-    Private ReadOnly _folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Protected Const DsNs As String = "http://www.w3.org/2000/09/xmldsig#"
+    Protected ReadOnly _folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
-    Private Function Write(name As String, content As String) As String
+    Protected Function Write(name As String, content As String) As String
         Dim file = Path.Combine(_folder, name)
         IO.File.WriteAllText(file, content)
         Return file
     End Function
 
-    Private Function Signed(Optional content As String = Records) As String
+    Protected Function Signed(Optional content As String = Records, Optional withUnknownIssuer As Boolean = False) As String
         Dim result As String = Nothing
         Dim source = Write("records.xml", content)
         Dim destination = Path.Combine(_folder, "signed.xml")
-        Assert.True(SignPicked(source, destination, result), result)
+        PickInDialog(TestCertificate(withUnknownIssuer))
+        Assert.True(NewSigner().Sign(source, destination, result), result)
         Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
         Return destination
     End Function
 
-    Private Shared Function Validate(file As String) As Tuple(Of String, Integer)
+    Protected Shared Function Validate(file As String) As Tuple(Of String, Integer)
         Dim result As String = Nothing
         Dim code As Integer = -1
         NewValidator().ValidateSignature(file, result, code)
         Return Tuple.Create(result, code)
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(_folder, True)
+    End Sub
+End Class
+
+' Jobs X1, X4 and X8: signing an XML file, validating it and removing its signature.
+Public Class XmlSigningTests
+    Inherits XmlFiles
 
     <Fact>
     Public Sub X1_SignWritesAnEnvelopedXadesSignature()
@@ -115,7 +125,4 @@ Public Class XmlSigningTests
         End Using
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(_folder, True)
-    End Sub
 End Class

@@ -33,8 +33,8 @@ End Namespace
 
 Namespace SBHTTPCRL
     Public Module Unit
+        ' Online retrieval needs no registration in the stand-in: the validator reads what it is given.
         Public Sub RegisterHTTPCRLRetrieverFactory()
-            Throw New NotSupportedException()
         End Sub
     End Module
 End Namespace
@@ -42,7 +42,6 @@ End Namespace
 Namespace SBHTTPOCSPClient
     Public Module Unit
         Public Sub RegisterHTTPOCSPClientFactory()
-            Throw New NotSupportedException()
         End Sub
     End Module
 End Namespace
@@ -50,18 +49,44 @@ End Namespace
 Namespace SBHTTPCertRetriever
     Public Module Unit
         Public Sub RegisterHTTPCertificateRetrieverFactory()
-            Throw New NotSupportedException()
         End Sub
     End Module
 End Namespace
 
 Namespace SBHTTPTSPClient
+    ' Stand-in for the time-stamping authority that Validator names, which can't be reached from here:
+    ' it contacts nothing and issues the token itself, the UTC time now over the digest of the data it is
+    ' given, in HashAlgorithm (28929 = SHA-256). The token is the text "time algorithm digest"; it is
+    ' not signed, since this authority has no certificate.
     Public Class TElHTTPTSPClient
         Implements IDisposable
 
         Public Property HTTPClient As SBHTTPSClient.TElHTTPSClient
         Public Property URL As String
         Public Property HashAlgorithm As Integer
+
+        Private Shared Function Hash(ByVal algorithm As Integer, ByVal data As Byte()) As Byte()
+            If algorithm <> 28929 Then
+                Throw New NotSupportedException("Hash algorithm " & algorithm & " is not supported.")
+            End If
+            Return System.Security.Cryptography.SHA256.Create().ComputeHash(data)
+        End Function
+
+        Friend Function Timestamp(ByVal data As Byte()) As Byte()
+            Dim token = String.Join(" ", Date.UtcNow.ToString("o", Globalization.CultureInfo.InvariantCulture), HashAlgorithm, Convert.ToBase64String(Hash(HashAlgorithm, data)))
+            Return Text.Encoding.ASCII.GetBytes(token)
+        End Function
+
+        ' The time of a token that holds the digest of the data, or Nothing when it doesn't.
+        Friend Shared Function Verify(ByVal token As Byte(), ByVal data As Byte()) As Date?
+            Dim parts = Text.Encoding.ASCII.GetString(token).Split(" "c)
+            Dim time As Date
+            If parts.Length <> 3 OrElse Not Date.TryParse(parts(0), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.RoundtripKind, time) OrElse
+                    Convert.ToBase64String(Hash(CInt(parts(1)), data)) <> parts(2) Then
+                Return Nothing
+            End If
+            Return time
+        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub

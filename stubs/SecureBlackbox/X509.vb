@@ -114,15 +114,18 @@ Namespace SBWinCertStorage
 End Namespace
 
 Namespace SBCRL
+    ' Holds an encoded CRL as validation data.
     Public Class TElCertificateRevocationList
         Implements IDisposable
 
+        Friend Property Data As Byte()
+
         Public Sub SaveToBuffer(ByRef buffer As Byte())
-            Throw New NotSupportedException()
+            buffer = Data
         End Sub
 
         Public Sub LoadFromBuffer(ByVal buffer As Byte())
-            Throw New NotSupportedException()
+            Data = buffer
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -132,22 +135,35 @@ End Namespace
 
 Namespace SBCRLStorage
     Public Class TElMemoryCRLStorage
+        Friend ReadOnly Property CRLs As New List(Of SBCRL.TElCertificateRevocationList)
+
         Public Sub Add(ByVal crl As SBCRL.TElCertificateRevocationList)
-            Throw New NotSupportedException()
+            CRLs.Add(crl)
         End Sub
     End Class
 End Namespace
 
 Namespace SBOCSPClient
+    ' Holds an encoded OCSP response as validation data.
     Public Class TElOCSPResponse
         Implements IDisposable
 
+        Friend Property Data As Byte()
+
+        ' Copies the response into the buffer; when the buffer is missing or too small, only sets size and returns False.
         Public Function Save(ByRef buffer As Byte(), ByVal offset As Integer, ByRef size As Integer) As Boolean
-            Throw New NotSupportedException()
+            If buffer Is Nothing OrElse buffer.Length - offset < Data.Length Then
+                size = Data.Length
+                Return False
+            End If
+            Array.Copy(Data, 0, buffer, offset, Data.Length)
+            size = Data.Length
+            Return True
         End Function
 
         Public Sub Load(ByVal buffer As Byte(), ByVal offset As Integer, ByVal size As Integer)
-            Throw New NotSupportedException()
+            Data = New Byte(size - 1) {}
+            Array.Copy(buffer, offset, Data, 0, size)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -206,8 +222,11 @@ Namespace SBCertValidator
         End Sub
 
         Public Sub AddKnownCRLs(ByVal storage As SBCRLStorage.TElMemoryCRLStorage)
-            Throw New NotSupportedException()
+            _knownCRLs.AddRange(storage.CRLs)
         End Sub
+
+        ' The chain that the last Validate built, the certificate first.
+        Friend ReadOnly Property BuiltChain As New List(Of X509Certificate2)
 
         Public Sub AddKnownOCSPResponses(ByVal response As SBOCSPClient.TElOCSPResponse)
             _knownOCSPResponses.Add(response)
@@ -228,6 +247,8 @@ Namespace SBCertValidator
             ElseIf validityMoment > subject.NotAfter.ToUniversalTime() Then
                 reason = reason Or 8
             End If
+            BuiltChain.Clear()
+            BuiltChain.Add(subject)
             If IsSelfIssued(subject) Then
                 Dim trusted = ImplicitlyTrustSelfSignedCertificates OrElse _trusted.Any(Function(c) c.RawData.SequenceEqual(subject.RawData))
                 validity = If(reason <> 0, SBX509.TSBCertificateValidity.cvInvalid, If(trusted, SBX509.TSBCertificateValidity.cvOk, SBX509.TSBCertificateValidity.cvSelfSigned))
@@ -245,6 +266,7 @@ Namespace SBCertValidator
                 Next
             End If
             chain.Build(subject)
+            BuiltChain.AddRange(chain.ChainElements.Cast(Of X509ChainElement).Skip(1).Select(Function(e) e.Certificate))
             Dim root = chain.ChainElements(chain.ChainElements.Count - 1).Certificate
             If Not IsSelfIssued(root) Then
                 reason = reason Or 32

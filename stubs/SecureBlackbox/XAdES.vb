@@ -14,21 +14,37 @@ Namespace SBXMLAdES
         End Function
     End Module
 
+    ' A reference to validation data by its digest: IsMatch compares the digest of the data it is given.
+    Public MustInherit Class TElXMLDigestRef
+        Friend Property DigestAlgorithm As String
+        Friend Property DigestValue As Byte()
+
+        Protected Function Matches(ByVal data As Byte()) As Boolean
+            Return data IsNot Nothing AndAlso SBUtils.CompareContent(Digest(DigestAlgorithm, data), DigestValue)
+        End Function
+    End Class
+
     Public Class TElXMLCertID
+        Inherits TElXMLDigestRef
+
         Public Function IsMatch(ByVal certificate As SBX509.TElX509Certificate) As Boolean
-            Throw New NotSupportedException()
+            Return Matches(certificate.CertificateBinary)
         End Function
     End Class
 
     Public Class TElXMLCRLRef
+        Inherits TElXMLDigestRef
+
         Public Function IsMatch(ByVal crl As SBCRL.TElCertificateRevocationList) As Boolean
-            Throw New NotSupportedException()
+            Return Matches(crl.Data)
         End Function
     End Class
 
     Public Class TElXMLOCSPRef
+        Inherits TElXMLDigestRef
+
         Public Function IsMatch(ByVal response As SBOCSPClient.TElOCSPResponse) As Boolean
-            Throw New NotSupportedException()
+            Return Matches(response.Data)
         End Function
     End Class
 End Namespace
@@ -104,6 +120,7 @@ Namespace SBXMLAdESIntf
         Implements IDisposable
 
         Friend Const XadesNs As String = "http://uri.etsi.org/01903/v1.3.2#"
+        Friend Const Xades141Ns As String = "http://uri.etsi.org/01903/v1.4.1#"
 
         Public Property XAdESVersion As Integer
         Public Property XAdESForm As Integer
@@ -193,62 +210,237 @@ Namespace SBXMLAdESIntf
         Private _properties As XmlElement
         Private _verifier As SBXMLSig.TElXMLVerifier
 
-        ' Reads the qualifying properties of a loaded signature, and its form from what they hold.
+        ' Reads the qualifying properties of a loaded signature, its validation data and time-stamps, and
+        ' its form from what they hold.
         Friend Sub Read(ByVal signature As XmlElement, ByVal verifier As SBXMLSig.TElXMLVerifier)
             _verifier = verifier
             _properties = signature.GetElementsByTagName("QualifyingProperties", XadesNs).OfType(Of XmlElement).FirstOrDefault()
             QualifyingProperties = Nothing
             XAdESForm = 0
+            SignatureTimestamps.Clear()
             If _properties Is Nothing Then
                 Return
             End If
             QualifyingProperties = New TElXAdESQualifyingProperties With {.XAdESPrefix = _properties.Prefix}
-            XAdESForm = If(Has("SignaturePolicyIdentifier"), 3, If(Has("SignedProperties"), 2, 1))
+            Dim unsigned = Child(_properties, "UnsignedProperties", XadesNs)
+            If unsigned IsNot Nothing Then
+                QualifyingProperties.UnsignedProperties = New TElXAdESUnsignedProperties
+                Dim values = QualifyingProperties.UnsignedProperties.UnsignedSignatureProperties
+                Dim certificates = Find("CertificateValues")
+                If certificates IsNot Nothing Then
+                    values.CertificateValues = New TElXAdESCertificateValues With {.EncapsulatedX509Certificates =
+                        Encapsulated(certificates, "EncapsulatedX509Certificate").Select(Function(d) New TElXAdESEncapsulatedData With {.Data = d}).ToList()}
+                End If
+                Dim revocation = Find("RevocationValues")
+                If revocation IsNot Nothing Then
+                    values.RevocationValues = New TElXAdESRevocationValues
+                    Dim crls = Child(revocation, "CRLValues", XadesNs)
+                    If crls IsNot Nothing Then
+                        values.RevocationValues.CRLValues = New TElXAdESCRLValues
+                        values.RevocationValues.CRLValues.CRLs.AddRange(Encapsulated(crls, "EncapsulatedCRLValue").Select(Function(d) New SBCRL.TElCertificateRevocationList With {.Data = d}))
+                    End If
+                    Dim ocsps = Child(revocation, "OCSPValues", XadesNs)
+                    If ocsps IsNot Nothing Then
+                        values.RevocationValues.OCSPValues = New TElXAdESOCSPValues
+                        values.RevocationValues.OCSPValues.OCSPResponses.AddRange(Encapsulated(ocsps, "EncapsulatedOCSPValue").Select(Function(d) New SBOCSPClient.TElOCSPResponse With {.Data = d}))
+                    End If
+                End If
+                For Each timestamp In Timestamps("SignatureTimeStamp")
+                    Dim time = TimestampTime(timestamp)
+                    SignatureTimestamps.Add(If(time.HasValue, New TElXAdESTimestamp With {.Time = time.Value}, Nothing))
+                Next
+            End If
+            Dim markers = {"SignedProperties", "SignaturePolicyIdentifier", "SignatureTimeStamp", "CompleteCertificateRefs", "SigAndRefsTimeStamp", "CertificateValues", "ArchiveTimeStamp"}
+            XAdESForm = 1
+            For i = 0 To markers.Length - 1
+                If Find(markers(i)) IsNot Nothing Then
+                    XAdESForm = i + 2
+                End If
+            Next
         End Sub
 
-        Private Function Has(ByVal localName As String) As Boolean
-            Return _properties.GetElementsByTagName(localName, XadesNs).Count > 0
+        Private Function Find(ByVal localName As String) As XmlElement
+            Return _properties.GetElementsByTagName(localName, If(localName = "ArchiveTimeStamp", Xades141Ns, XadesNs)).OfType(Of XmlElement).FirstOrDefault()
         End Function
 
-        ' Checks that the signed properties are signed and name the signer's certificate.
+        Private Function Timestamps(ByVal localName As String) As IEnumerable(Of XmlElement)
+            Return _properties.GetElementsByTagName(localName, If(localName = "ArchiveTimeStamp", Xades141Ns, XadesNs)).OfType(Of XmlElement).ToList()
+        End Function
+
+        Private Shared Function Encapsulated(ByVal parent As XmlElement, ByVal localName As String) As IEnumerable(Of Byte())
+            Return parent.ChildNodes.OfType(Of XmlElement).Where(Function(e) e.LocalName = localName).Select(Function(e) Convert.FromBase64String(e.InnerText)).ToList()
+        End Function
+
+        ' The canonical octets that a time-stamp of this kind covers.
+        Private Function TimestampData(ByVal timestamp As XmlElement) As Byte()
+            Dim signature = _verifier.SignatureElement
+            Dim covered As New List(Of XmlElement)
+            Select Case timestamp.LocalName
+                Case "SignatureTimeStamp"
+                    covered.Add(Child(signature, "SignatureValue"))
+                Case "SigAndRefsTimeStamp"
+                    covered.Add(Child(signature, "SignatureValue"))
+                    covered.AddRange(Timestamps("SignatureTimeStamp"))
+                    covered.Add(Find("CompleteCertificateRefs"))
+                    covered.Add(Find("CompleteRevocationRefs"))
+                Case Else
+                    covered.AddRange({Child(signature, "SignedInfo"), Child(signature, "SignatureValue"), Child(signature, "KeyInfo")})
+                    Dim before = timestamp.PreviousSibling
+                    Dim properties As New List(Of XmlElement)
+                    While before IsNot Nothing
+                        If TypeOf before Is XmlElement Then
+                            properties.Insert(0, DirectCast(before, XmlElement))
+                        End If
+                        before = before.PreviousSibling
+                    End While
+                    covered.AddRange(properties)
+            End Select
+            Return covered.Where(Function(e) e IsNot Nothing).SelectMany(Function(e) Canonicalize(e)).ToArray()
+        End Function
+
+        Private Function TimestampTime(ByVal timestamp As XmlElement) As Date?
+            Dim token = Child(timestamp, "EncapsulatedTimeStamp", XadesNs)
+            Return If(token Is Nothing, Nothing, SBHTTPTSPClient.TElHTTPTSPClient.Verify(Convert.FromBase64String(token.InnerText), TimestampData(timestamp)))
+        End Function
+
+        Private Function AllTimestampsVerify(ByVal localName As String) As Boolean
+            Return Timestamps(localName).All(Function(t) TimestampTime(t).HasValue)
+        End Function
+
+        ' Checks that the signed properties are signed and name the signer's certificate, and each time-stamp against its data.
         Public Function Validate(ByRef reasons As Integer) As TSBXAdESValidity
             reasons = 0
-            Dim signed = _properties.GetElementsByTagName("SignedProperties", XadesNs).OfType(Of XmlElement).FirstOrDefault()
+            Dim signed = Find("SignedProperties")
             If signed Is Nothing OrElse Not _verifier.References.Any(Function(r) r.URI = "#" & signed.GetAttribute("Id")) Then
                 reasons = reasons Or 2
             End If
-            Dim certDigest = _properties.GetElementsByTagName("CertDigest", XadesNs).OfType(Of XmlElement).FirstOrDefault()
+            Dim certDigest = Find("CertDigest")
             If certDigest Is Nothing Then
                 reasons = reasons Or 4
             ElseIf _verifier.SignerCertificate Is Nothing OrElse Not SBUtils.CompareContent(Convert.FromBase64String(Child(certDigest, "DigestValue").InnerText),
                     Digest(Child(certDigest, "DigestMethod").GetAttribute("Algorithm"), _verifier.SignerCertificate.CertificateBinary)) Then
                 reasons = reasons Or 32
             End If
+            If Not AllTimestampsVerify("SignatureTimeStamp") Then
+                reasons = reasons Or 1048576
+            End If
+            If Not AllTimestampsVerify("SigAndRefsTimeStamp") Then
+                reasons = reasons Or 16777216
+            End If
+            If Not AllTimestampsVerify("ArchiveTimeStamp") Then
+                reasons = reasons Or 67108864
+            End If
             Return If(reasons = 0, TSBXAdESValidity.xsvValid, TSBXAdESValidity.xsvInvalid)
         End Function
 
+        ' The xades:UnsignedSignatureProperties of the signature, made where it has none.
+        Private Function UnsignedSignatureProperties() As XmlElement
+            Dim prefix = _properties.Prefix
+            Dim unsigned = If(Child(_properties, "UnsignedProperties", XadesNs), AddElement(_properties, prefix, "UnsignedProperties", XadesNs))
+            Return If(Child(unsigned, "UnsignedSignatureProperties", XadesNs), AddElement(unsigned, prefix, "UnsignedSignatureProperties", XadesNs))
+        End Function
+
+        Private Function AddProperty(ByVal parent As XmlElement, ByVal localName As String, Optional ByVal text As String = Nothing) As XmlElement
+            Return AddElement(parent, _properties.Prefix, localName, XadesNs, text)
+        End Function
+
+        Private Function AddTimestamp(ByVal tspClient As SBHTTPTSPClient.TElHTTPTSPClient, ByVal localName As String, ByVal form As Integer) As Integer
+            Dim timestamp As XmlElement
+            If localName = "ArchiveTimeStamp" Then
+                timestamp = AddElement(UnsignedSignatureProperties(), "xadesv141", localName, Xades141Ns)
+                timestamp.SetAttribute("xmlns:xadesv141", Xades141Ns)
+            Else
+                timestamp = AddProperty(UnsignedSignatureProperties(), localName)
+            End If
+            timestamp.SetAttribute("Id", localName & "-" & SBRandom.SBRndGenerate(0).ToString())
+            AddDs(timestamp, "CanonicalizationMethod").SetAttribute("Algorithm", C14N)
+            Try
+                AddProperty(timestamp, "EncapsulatedTimeStamp", Convert.ToBase64String(tspClient.Timestamp(TimestampData(timestamp))))
+            Catch ex As Exception
+                timestamp.ParentNode.RemoveChild(timestamp)
+                Return 1
+            End Try
+            XAdESForm = Math.Max(XAdESForm, form)
+            Return 0
+        End Function
+
+        ' Adds a signature time-stamp (XAdES-T); returns 0 when it is added.
         Public Function AddSignatureTimestamp(ByVal tspClient As SBHTTPTSPClient.TElHTTPTSPClient) As Integer
-            Throw New NotSupportedException()
+            Dim result = AddTimestamp(tspClient, "SignatureTimeStamp", 4)
+            Read(_verifier.SignatureElement, _verifier)
+            Return result
         End Function
 
+        ' The time-stamps' own validation data: the stand-in authority has no certificate, so it holds when they verify.
         Public Function AddTimestampValidationData() As TSBXAdESValidity
-            Throw New NotSupportedException()
+            Return If({"SignatureTimeStamp", "SigAndRefsTimeStamp", "ArchiveTimeStamp"}.All(AddressOf AllTimestampsVerify), TSBXAdESValidity.xsvValid, TSBXAdESValidity.xsvInvalid)
         End Function
 
+        ' Validates the signer's chain and adds references to its certificates and revocation data (XAdES-C).
         Public Function AddValidationDataRefs() As TSBXAdESValidity
-            Throw New NotSupportedException()
+            Dim validator = If(CertificateValidator, New SBCertValidator.TElX509CertificateValidator)
+            RaiseEvent OnBeforeCertificateValidate(Me, _verifier.SignerCertificate, validator)
+            validator.OfflineMode = OfflineMode
+            Dim validity As SBX509.TSBCertificateValidity
+            Dim reason As Integer
+            validator.Validate(_verifier.SignerCertificate, DirectCast(_verifier.SignerKeyData, SBXMLSec.TElXMLKeyInfoX509Data).CertStorage, True, False, Date.UtcNow, validity, reason)
+            Dim valid = validity = SBX509.TSBCertificateValidity.cvOk OrElse validity = SBX509.TSBCertificateValidity.cvSelfSigned
+            If Not valid AndAlso Not IgnoreChainValidationErrors Then
+                Return TSBXAdESValidity.xsvInvalid
+            End If
+            Dim certRefs = AddProperty(AddProperty(UnsignedSignatureProperties(), "CompleteCertificateRefs"), "CertRefs")
+            For Each certificate In validator.BuiltChain
+                Dim uri = ""
+                RaiseEvent OnStoreCertificate(Me, New SBX509.TElX509Certificate(certificate), uri)
+                Dim cert = AddProperty(certRefs, "Cert")
+                If uri <> "" Then
+                    cert.SetAttribute("URI", uri)
+                End If
+                Dim certDigest = AddProperty(cert, "CertDigest")
+                AddDs(certDigest, "DigestMethod").SetAttribute("Algorithm", Sha256Uri)
+                AddDs(certDigest, "DigestValue", Convert.ToBase64String(Digest(Sha256Uri, certificate.RawData)))
+            Next
+            AddProperty(UnsignedSignatureProperties(), "CompleteRevocationRefs")
+            XAdESForm = Math.Max(XAdESForm, 5)
+            Return If(valid, TSBXAdESValidity.xsvValid, TSBXAdESValidity.xsvInvalid)
         End Function
 
+        ' Adds a time-stamp over the signature and its validation data references (XAdES-X).
         Public Function AddSigAndRefsTimestamp(ByVal tspClient As SBHTTPTSPClient.TElHTTPTSPClient) As Integer
-            Throw New NotSupportedException()
+            Return AddTimestamp(tspClient, "SigAndRefsTimeStamp", 6)
         End Function
 
+        ' Adds the referenced certificates themselves, got back through OnRetrieveCertificate or from KeyInfo (XAdES-X-L).
         Public Function AddValidationDataValues() As TSBXAdESValidity
-            Throw New NotSupportedException()
+            Dim known = DirectCast(_verifier.SignerKeyData, SBXMLSec.TElXMLKeyInfoX509Data).CertStorage
+            Dim values = AddProperty(UnsignedSignatureProperties(), "CertificateValues")
+            Dim result = TSBXAdESValidity.xsvValid
+            For Each cert In Find("CompleteCertificateRefs").GetElementsByTagName("Cert", XadesNs).OfType(Of XmlElement)
+                Dim certDigest = Child(cert, "CertDigest", XadesNs)
+                Dim certId As New SBXMLAdES.TElXMLCertID With {.DigestAlgorithm = Child(certDigest, "DigestMethod").GetAttribute("Algorithm"),
+                    .DigestValue = Convert.FromBase64String(Child(certDigest, "DigestValue").InnerText)}
+                Dim certificate As SBX509.TElX509Certificate = Nothing
+                Dim release As Boolean
+                If cert.HasAttribute("URI") Then
+                    RaiseEvent OnRetrieveCertificate(Me, cert.GetAttribute("URI"), certId, certificate, release)
+                End If
+                If certificate Is Nothing Then
+                    certificate = Enumerable.Range(0, known.Count).Select(Function(i) known.Certificates(i)).FirstOrDefault(AddressOf certId.IsMatch)
+                End If
+                If certificate Is Nothing Then
+                    result = TSBXAdESValidity.xsvIncomplete
+                Else
+                    AddProperty(values, "EncapsulatedX509Certificate", Convert.ToBase64String(certificate.CertificateBinary))
+                End If
+            Next
+            AddProperty(UnsignedSignatureProperties(), "RevocationValues")
+            XAdESForm = Math.Max(XAdESForm, 7)
+            Return result
         End Function
 
+        ' Adds an archive time-stamp over the signature and all its properties (XAdES-A).
         Public Function AddArchiveTimestamp(ByVal tspClient As SBHTTPTSPClient.TElHTTPTSPClient) As Integer
-            Throw New NotSupportedException()
+            Return AddTimestamp(tspClient, "ArchiveTimeStamp", 8)
         End Function
     End Class
 End Namespace
