@@ -175,15 +175,20 @@ Namespace SBXMLSig
 
         ' Writes the enveloped signature into the element, formats it, then computes digests and the signature value.
         Public Sub Save(ByVal element As SBXMLCore.TElXMLDOMElement)
-            If _key Is Nothing Then
-                GenerateSignature()
-            End If
             Dim target = DirectCast(element.Node, XmlElement)
-            Dim doc = target.OwnerDocument
             If SBXMLUtils.GetElementId(element) = "" AndAlso Not String.IsNullOrEmpty(EnvelopingObjectID) Then
                 target.SetAttribute("Id", EnvelopingObjectID)
             End If
+            Write(target)
+        End Sub
 
+        ' Writes the signature under the parent node: references with URIData are detached and digest
+        ' that data, the others are enveloped references to elements of the parent's document.
+        Friend Function Write(ByVal parent As XmlNode) As XmlElement
+            If _key Is Nothing Then
+                GenerateSignature()
+            End If
+            Dim doc = If(TryCast(parent, XmlDocument), parent.OwnerDocument)
             Dim signature = doc.CreateElement("ds", "Signature", DsNs)
             signature.SetAttribute("xmlns:ds", DsNs)
             signature.SetAttribute("Id", "Signature-" & SBRandom.SBRndGenerate(0).ToString())
@@ -192,7 +197,7 @@ Namespace SBXMLSig
             AddDs(signedInfo, "SignatureMethod").SetAttribute("Algorithm", RsaSha256)
             Dim digestValues As New List(Of XmlElement)
             For Each ref In References
-                digestValues.Add(AddReference(signedInfo, ref.URI, DigestUri(ref.DigestMethod), Enveloped, Nothing))
+                digestValues.Add(AddReference(signedInfo, ref.URI, DigestUri(ref.DigestMethod), If(ref.URIData Is Nothing, Enveloped, Nothing), Nothing))
             Next
             AddDs(signature, "SignatureValue")
             Dim certificate = DirectCast(KeyData, SBXMLSec.TElXMLKeyInfoX509Data).Certificate
@@ -205,18 +210,22 @@ Namespace SBXMLSig
                 signedProperties = xades.Write(AddDs(signature, "Object"), signature.GetAttribute("Id"))
                 digestValues.Add(AddReference(signedInfo, "#" & signedProperties.GetAttribute("Id"), Sha256Uri, Nothing, "http://uri.etsi.org/01903#SignedProperties"))
             End If
-            target.AppendChild(signature)
-            Format(signature, 1, "/" & target.Name)
+            parent.AppendChild(signature)
+            Format(signature, 1, If(TypeOf parent Is XmlElement, "/" & parent.Name, ""))
 
             For i = 0 To References.Count - 1
-                Dim referenced = If(References(i).URI = "", doc.DocumentElement, FindById(doc, References(i).URI.TrimStart("#"c)))
-                SetText(digestValues(i), Digest(DigestUri(References(i).DigestMethod), Canonicalize(referenced, signature)))
+                Dim data = References(i).URIData
+                If data Is Nothing Then
+                    data = Canonicalize(If(References(i).URI = "", doc.DocumentElement, FindById(doc, References(i).URI.TrimStart("#"c))), signature)
+                End If
+                SetText(digestValues(i), Digest(DigestUri(References(i).DigestMethod), data))
             Next
             If signedProperties IsNot Nothing Then
                 SetText(digestValues.Last(), Digest(Sha256Uri, Canonicalize(signedProperties)))
             End If
             SetText(Child(signature, "SignatureValue"), _key.SignData(Canonicalize(signedInfo), HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1))
-        End Sub
+            Return signature
+        End Function
 
         Private Shared Function AddReference(ByVal signedInfo As XmlElement, ByVal uri As String, ByVal digestAlgorithm As String, ByVal transform As String, ByVal type As String) As XmlElement
             Dim reference = AddDs(signedInfo, "Reference")
