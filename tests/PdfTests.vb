@@ -1,0 +1,79 @@
+Imports System.IO
+Imports System.Security.Cryptography.Pkcs
+Imports System.Text
+Imports System.Text.RegularExpressions
+
+' Job X3: signing a PDF with an invisible PAdES signature.
+Public Class PdfTests
+    Implements IDisposable
+
+    Private ReadOnly _folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    ' A one-page PDF with a blue rectangle, its cross-reference table written by offset.
+    Private Function OnePagePdf() As String
+        Dim content = "0 0 1 rg 72 600 200 100 re f"
+        Dim objects = {"<< /Type /Catalog /Pages 2 0 R >>", "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
+            "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 612 792] /Contents 4 0 R >>",
+            "<< /Length " & content.Length & " >>" & vbLf & "stream" & vbLf & content & vbLf & "endstream"}
+        Dim pdf As New StringBuilder("%PDF-1.4" & vbLf)
+        Dim offsets As New List(Of Integer)
+        For i = 0 To objects.Length - 1
+            offsets.Add(pdf.Length)
+            pdf.Append(i + 1 & " 0 obj" & vbLf & objects(i) & vbLf & "endobj" & vbLf)
+        Next
+        Dim xref = pdf.Length
+        pdf.Append("xref" & vbLf & "0 5" & vbLf & "0000000000 65535 f " & vbLf)
+        For Each offset In offsets
+            pdf.Append(offset.ToString("D10") & " 00000 n " & vbLf)
+        Next
+        pdf.Append("trailer" & vbLf & "<< /Size 5 /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+        Dim file = Path.Combine(_folder, "page.pdf")
+        IO.File.WriteAllText(file, pdf.ToString())
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub X3_SignAddsADetachedCmsOverTheByteRange()
+        Dim source = OnePagePdf()
+        Dim destination = Path.Combine(_folder, "signed.pdf")
+        Dim result As String = Nothing
+        PickInDialog(TestCertificate())
+        Assert.True(NewSigner().Sign(source, destination, result), result)
+        Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
+
+        Dim original = File.ReadAllBytes(source)
+        Dim signed = File.ReadAllBytes(destination)
+        Assert.Equal(original, signed.Take(original.Length).ToArray())
+        Dim text = Encoding.GetEncoding("ISO-8859-1").GetString(signed)
+        Assert.Contains("/SubFilter /ETSI.CAdES.detached", text)
+        Dim range = Regex.Match(text, "/ByteRange \[\s*(\d+)\s+(\d+)\s+(\d+)\s+(\d+)\s*\]").Groups.Cast(Of Group).Skip(1).Select(Function(g) CInt(g.Value)).ToArray()
+        Assert.Equal(0, range(0))
+        Assert.Equal(signed.Length, range(2) + range(3))
+        Assert.Equal(AscW("<"), CInt(signed(range(1))))
+        Assert.Equal(AscW(">"), CInt(signed(range(2) - 1)))
+
+        Dim hex = text.Substring(range(1) + 1, range(2) - range(1) - 2)
+        Dim der = Enumerable.Range(0, hex.Length \ 2).Select(Function(i) Convert.ToByte(hex.Substring(i * 2, 2), 16)).ToArray()
+        Dim length = 4 + der(2) * 256 + der(3)
+        Dim cms As New SignedCms(New ContentInfo(signed.Take(range(1)).Concat(signed.Skip(range(2))).ToArray()), True)
+        cms.Decode(der.Take(length).ToArray())
+        cms.CheckSignature(True)
+        Assert.Equal(TestCertificate().Thumbprint, cms.SignerInfos(0).Certificate.Thumbprint)
+    End Sub
+
+    <Fact>
+    Public Sub X3_AFileThatIsNotAPdfLeavesNoDestination()
+        Dim source = Path.Combine(_folder, "fake.pdf")
+        File.WriteAllText(source, "plain text")
+        Dim destination = Path.Combine(_folder, "signed.pdf")
+        Dim result As String = Nothing
+        PickInDialog(TestCertificate())
+        Assert.False(NewSigner().Sign(source, destination, result))
+        Assert.Equal("Error during signature creation: The file is not a PDF document.", result)
+        Assert.False(File.Exists(destination))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(_folder, True)
+    End Sub
+End Class
