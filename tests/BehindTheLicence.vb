@@ -77,6 +77,30 @@ Friend Module BehindTheLicence
         clock.Start()
     End Sub
 
+    ' Signs the source to the destination, picking the test certificate in the dialog, and checks Sign's answer.
+    Function SignTo(source As String, destination As String, Optional withUnknownIssuer As Boolean = False) As String
+        Dim result As String = Nothing
+        PickInDialog(TestCertificate(withUnknownIssuer))
+        Assert.True(NewSigner().Sign(source, destination, result), result)
+        Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
+        Return destination
+    End Function
+
+    ' Validator's answer, result text and error code, for the file.
+    Function Validate(file As String) As Tuple(Of String, Integer)
+        Dim result As String = Nothing
+        Dim code As Integer = -1
+        NewValidator().ValidateSignature(file, result, code)
+        Return Tuple.Create(result, code)
+    End Function
+
+    Function Upgrade(file As String) As Tuple(Of String, Integer)
+        Dim result As String = Nothing
+        Dim code As Integer = -1
+        NewValidator().UpgradeSignature(file, result, code)
+        Return Tuple.Create(result, code)
+    End Function
+
     ' Serves the given paths on 127.0.0.1 (404 for any other) until the returned listener is closed.
     Function Serve(files As Dictionary(Of String, Byte()), ByRef baseUrl As String) As HttpListener
         Dim listener As HttpListener = Nothing

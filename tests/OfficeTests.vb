@@ -63,26 +63,7 @@ Public Class OfficeTests
     End Function
 
     Private Function Sign(source As String) As String
-        Dim result As String = Nothing
-        Dim destination = Path.Combine(_folder, "signed-" & Path.GetFileName(source))
-        PickInDialog(TestCertificate())
-        Assert.True(NewSigner().Sign(source, destination, result), result)
-        Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
-        Return destination
-    End Function
-
-    Private Shared Function Validate(file As String) As Tuple(Of String, Integer)
-        Dim result As String = Nothing
-        Dim code As Integer = -1
-        NewValidator().ValidateSignature(file, result, code)
-        Return Tuple.Create(result, code)
-    End Function
-
-    Private Shared Function Upgrade(file As String) As Tuple(Of String, Integer)
-        Dim result As String = Nothing
-        Dim code As Integer = -1
-        NewValidator().UpgradeSignature(file, result, code)
-        Return Tuple.Create(result, code)
+        Return SignTo(source, Path.Combine(_folder, "signed-" & Path.GetFileName(source)))
     End Function
 
     Private Shared Sub Replace(file As String, entry As String, content As String)

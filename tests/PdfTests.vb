@@ -35,11 +35,7 @@ Public Class PdfTests
     <Fact>
     Public Sub X3_SignAddsADetachedCmsOverTheByteRange()
         Dim source = OnePagePdf()
-        Dim destination = Path.Combine(_folder, "signed.pdf")
-        Dim result As String = Nothing
-        PickInDialog(TestCertificate())
-        Assert.True(NewSigner().Sign(source, destination, result), result)
-        Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
+        Dim destination = SignTo(source, Path.Combine(_folder, "signed.pdf"))
 
         Dim original = File.ReadAllBytes(source)
         Dim signed = File.ReadAllBytes(destination)

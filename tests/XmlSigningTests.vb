@@ -18,20 +18,7 @@ Public MustInherit Class XmlFiles
     End Function
 
     Protected Function Signed(Optional content As String = Records, Optional withUnknownIssuer As Boolean = False) As String
-        Dim result As String = Nothing
-        Dim source = Write("records.xml", content)
-        Dim destination = Path.Combine(_folder, "signed.xml")
-        PickInDialog(TestCertificate(withUnknownIssuer))
-        Assert.True(NewSigner().Sign(source, destination, result), result)
-        Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
-        Return destination
-    End Function
-
-    Protected Shared Function Validate(file As String) As Tuple(Of String, Integer)
-        Dim result As String = Nothing
-        Dim code As Integer = -1
-        NewValidator().ValidateSignature(file, result, code)
-        Return Tuple.Create(result, code)
+        Return SignTo(Write("records.xml", content), Path.Combine(_folder, "signed.xml"), withUnknownIssuer)
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose

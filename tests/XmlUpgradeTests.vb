@@ -5,13 +5,6 @@ Imports System.Xml
 Public Class XmlUpgradeTests
     Inherits XmlFiles
 
-    Private Shared Function Upgrade(file As String) As Tuple(Of String, Integer)
-        Dim result As String = Nothing
-        Dim code As Integer = -1
-        NewValidator().UpgradeSignature(file, result, code)
-        Return Tuple.Create(result, code)
-    End Function
-
     <Fact>
     Public Sub X6_UpgradeAddsEachFormOnceAndStillValidates()
         Dim destination = Signed()
