@@ -1,5 +1,5 @@
 ' Stand-in for SecureBlackbox (stubs/SecureBlackbox): PDF signing (SBPDF, SBPAdES, SBPDFSecurity).
-' A signature is an incremental update: an invisible signature field on the first page whose
+' A signature is an incremental update: an invisible signature field (the only kind written) on the first page whose
 ' /Contents is a detached CMS (SignedCms) over the /ByteRange, signed with the handler's certificate.
 ' It reads PDFs whose catalog and pages stand as plain objects with a cross-reference table or stream.
 Imports System.IO
@@ -17,7 +17,7 @@ Namespace SBPDF
     Public MustInherit Class TElPDFSecurityHandler
         ' The /Filter and /SubFilter of the signature dictionary, and the CMS over the signed bytes.
         Friend MustOverride ReadOnly Property FilterNames As String
-        Friend MustOverride Function Sign(ByVal data As Byte(), ByVal signingTime As Date) As Byte()
+        Friend MustOverride Function Sign(ByVal data As Byte()) As Byte()
     End Class
 
     Public Class TElPDFSignature
@@ -105,10 +105,9 @@ Namespace SBPDF
             pageDictionary = If(pageDictionary.Contains("/Annots"), Regex.Replace(pageDictionary, "/Annots\s*\[", "/Annots [" & field & " 0 R "),
                 WithEntry(pageDictionary, "/Annots [" & field & " 0 R]"))
 
-            Dim rect = If(signature.Invisible, "[0 0 0 0]", "[36 36 236 96]")
             Dim objects As New SortedDictionary(Of Integer, String) From {
                 {size, "<< /Type /Sig " & signature.Handler.FilterNames & " /ByteRange [0 ########## ########## ##########] /Contents <" & New String("0"c, ContentsSize * 2) & "> /M (D:" & signature.SigningTime.ToUniversalTime().ToString("yyyyMMddHHmmss") & "+00'00') >>"},
-                {field, "<< /Type /Annot /Subtype /Widget /FT /Sig /T (Signature" & size & ") /V " & size & " 0 R /F 132 /Rect " & rect & " /P " & page & " 0 R >>"},
+                {field, "<< /Type /Annot /Subtype /Widget /FT /Sig /T (Signature" & size & ") /V " & size & " 0 R /F 132 /Rect [0 0 0 0] /P " & page & " 0 R >>"},
                 {root, WithEntry(catalog, "/AcroForm << /Fields [" & field & " 0 R] /SigFlags 3 >>")},
                 {page, pageDictionary}}
             Dim update As New StringBuilder(vbLf)
@@ -132,7 +131,7 @@ Namespace SBPDF
             text = text.Replace("########## ########## ##########", byteRange)
             Dim bytes = _original.Concat(Latin1.GetBytes(text)).ToArray()
             Dim signed = bytes.Take(contentsStart).Concat(bytes.Skip(contentsEnd)).ToArray()
-            Dim cms = signature.Handler.Sign(signed, signature.SigningTime)
+            Dim cms = signature.Handler.Sign(signed)
             If cms.Length > ContentsSize Then
                 Throw New InvalidOperationException("The signature is larger than the space kept for it.")
             End If
@@ -184,16 +183,14 @@ Namespace SBPAdES
         End Property
 
         ' A detached CMS with SHA-256; a CAdES one (pastEnhanced) names the signing certificate in an ESS
-        ' signing-certificate-v2 attribute, a basic one carries the signing time.
-        Friend Overrides Function Sign(ByVal data As Byte(), ByVal signingTime As Date) As Byte()
+        ' signing-certificate-v2 attribute.
+        Friend Overrides Function Sign(ByVal data As Byte()) As Byte()
             Dim certificate = CertStorage.Certificates(0).Certificate
             Dim signer As New CmsSigner(SubjectIdentifierType.IssuerAndSerialNumber, certificate) With {.DigestAlgorithm = New Oid("2.16.840.1.101.3.4.2.1")}
             If PAdESSignatureType = TSBPAdESSignatureType.pastEnhanced Then
                 Dim certHash = SHA256.Create().ComputeHash(certificate.RawData)
                 Dim essCertIdV2 = New Byte() {&H30, &H26, &H30, &H24, &H30, &H22, &H4, &H20}.Concat(certHash).ToArray()
                 signer.SignedAttributes.Add(New AsnEncodedData(New Oid("1.2.840.113549.1.9.16.2.47"), essCertIdV2))
-            Else
-                signer.SignedAttributes.Add(New Pkcs9SigningTime(signingTime))
             End If
             Dim cms As New SignedCms(New ContentInfo(data), True)
             cms.ComputeSignature(signer, True)
