@@ -14,12 +14,12 @@ Namespace SBX509
     Public Class TElX509Certificate
         Implements IDisposable
 
-        Public Property Certificate As X509Certificate2
+        Friend Property Certificate As X509Certificate2
 
         Public Sub New()
         End Sub
 
-        Public Sub New(ByVal certificate As X509Certificate2)
+        Friend Sub New(ByVal certificate As X509Certificate2)
             Me.Certificate = certificate
         End Sub
 

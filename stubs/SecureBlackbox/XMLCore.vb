@@ -8,14 +8,14 @@ Namespace SBXMLCore
     Public Class TElXMLDOMNode
         Private Shared ReadOnly Wrappers As New ConditionalWeakTable(Of XmlNode, TElXMLDOMNode)
 
-        Public ReadOnly Property Node As XmlNode
+        Friend ReadOnly Property Node As XmlNode
 
         Protected Sub New(ByVal node As XmlNode)
             Me.Node = node
             Wrappers.Add(node, Me)
         End Sub
 
-        Public Shared Function Wrap(ByVal node As XmlNode) As TElXMLDOMNode
+        Friend Shared Function Wrap(ByVal node As XmlNode) As TElXMLDOMNode
             Dim found As TElXMLDOMNode = Nothing
             If node Is Nothing OrElse Wrappers.TryGetValue(node, found) Then
                 Return found
@@ -127,7 +127,7 @@ Namespace SBXMLCore
             MyBase.New(document)
         End Sub
 
-        Public ReadOnly Property Document As XmlDocument
+        Friend ReadOnly Property Document As XmlDocument
             Get
                 Return DirectCast(Node, XmlDocument)
             End Get
