@@ -36,9 +36,12 @@ Friend Module BehindTheLicence
     End Sub
 
     ' A certificate with its private key in the personal store, put there as a user does (openssl, certmgr):
-    ' self-signed, or issued by a certificate authority that the store doesn't hold.
+    ' self-signed, or issued by a certificate authority that the store doesn't hold. Mono reads back only
+    ' some keys from its store, so another key is made, a few times at most, until the store gives it back.
     Function TestCertificate(Optional withUnknownIssuer As Boolean = False) As X509Certificate2
-        If Not _certificates.ContainsKey(withUnknownIssuer) Then
+        Dim attempts = 0
+        While Not _certificates.ContainsKey(withUnknownIssuer)
+            attempts += 1
             Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
             Dim file = Function(name As String) Path.Combine(folder, name)
             Dim subject = "/CN=Daldevik Test Signer " & Path.GetFileName(folder)
@@ -53,8 +56,15 @@ Friend Module BehindTheLicence
             Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("cert.pem"), file("cert.cer")))
             Run("certmgr", "-importKey -c -p secret My " & file("cert.pfx"))
             Run("certmgr", "-add -c My " & file("cert.cer"))
-            _certificates(withUnknownIssuer) = New X509Certificate2(file("cert.cer"))
-        End If
+            Dim certificate As New X509Certificate2(file("cert.cer"))
+            Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+            store.Open(OpenFlags.ReadOnly)
+            Dim stored = store.Certificates.Find(X509FindType.FindByThumbprint, certificate.Thumbprint, False)
+            store.Close()
+            If attempts = 5 OrElse (stored.Count > 0 AndAlso stored(0).HasPrivateKey) Then
+                _certificates(withUnknownIssuer) = certificate
+            End If
+        End While
         Return _certificates(withUnknownIssuer)
     End Function
 
