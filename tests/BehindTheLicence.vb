@@ -37,7 +37,8 @@ Friend Module BehindTheLicence
 
     ' A certificate with its private key in the personal store, put there as a user does (openssl, certmgr):
     ' self-signed, or issued by a certificate authority that the store doesn't hold. Mono reads back only
-    ' some keys from its store, so another key is made, a few times at most, until the store gives it back.
+    ' some keys from its store, so another key is made, a few times at most, until the store gives it back;
+    ' the certificate is the store's, with its private key.
     Function TestCertificate(Optional withUnknownIssuer As Boolean = False) As X509Certificate2
         Dim attempts = 0
         While Not _certificates.ContainsKey(withUnknownIssuer)
@@ -56,13 +57,12 @@ Friend Module BehindTheLicence
             Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("cert.pem"), file("cert.cer")))
             Run("certmgr", "-importKey -c -p secret My " & file("cert.pfx"))
             Run("certmgr", "-add -c My " & file("cert.cer"))
-            Dim certificate As New X509Certificate2(file("cert.cer"))
             Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
             store.Open(OpenFlags.ReadOnly)
-            Dim stored = store.Certificates.Find(X509FindType.FindByThumbprint, certificate.Thumbprint, False)
+            Dim stored = store.Certificates.Find(X509FindType.FindByThumbprint, New X509Certificate2(file("cert.cer")).Thumbprint, False)(0)
             store.Close()
-            If attempts = 5 OrElse (stored.Count > 0 AndAlso stored(0).HasPrivateKey) Then
-                _certificates(withUnknownIssuer) = certificate
+            If attempts = 5 OrElse stored.HasPrivateKey Then
+                _certificates(withUnknownIssuer) = stored
             End If
         End While
         Return _certificates(withUnknownIssuer)
