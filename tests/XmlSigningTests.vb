@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Security.Cryptography.X509Certificates
+Imports System.Security.Cryptography.Xml
 Imports System.Text
 Imports System.Xml
 
@@ -99,9 +101,10 @@ Public Class XmlSigningTests
     <Fact>
     Public Sub X1_DocumentTypeIsFetchedBeforeSigning()
         Dim baseUrl As String = Nothing
-        Dim dtd = Encoding.UTF8.GetBytes("<!ELEMENT records (record*)><!ELEMENT record (name, amount)>")
+        Dim dtd = Encoding.UTF8.GetBytes("<!ELEMENT records (record*)><!ELEMENT record (name, amount)><!ENTITY first ""Alpha"">")
         Using server = Serve(New Dictionary(Of String, Byte()) From {{"/records.dtd", dtd}}, baseUrl)
-            Dim destination = Signed("<!DOCTYPE records SYSTEM """ & baseUrl & "records.dtd"">" & vbLf & Records)
+            Dim destination = Signed("<!DOCTYPE records SYSTEM """ & baseUrl & "records.dtd"">" & vbLf & Records.Replace("Alpha", "&first;"))
+            Assert.Contains("<record><name>Alpha</name><amount>10</amount></record>", IO.File.ReadAllText(destination))
             Assert.Equal(Tuple.Create("Signature is valid.", 0), Validate(destination))
 
             Dim result As String = Nothing
@@ -110,6 +113,36 @@ Public Class XmlSigningTests
             Assert.False(NewSigner().Sign(source, Path.Combine(_folder, "missing-signed.xml"), result))
             Assert.Contains("Failed to retireve data from: " & baseUrl & "missing.dtd", result)
         End Using
+    End Sub
+
+    ' An enveloped signature that another tool made: RSA-SHA1, exclusive C14N, SHA-1 digest, no XAdES.
+    <Fact>
+    Public Sub X4_X8_ForeignSignatureIsCheckedByTheAlgorithmsItNames()
+        Dim certificate = TestCertificate()
+        Dim doc As New XmlDocument With {.PreserveWhitespace = True}
+        doc.LoadXml(Records)
+        Dim signer As New SignedXml(doc) With {.SigningKey = certificate.GetRSAPrivateKey()}
+        signer.SignedInfo.CanonicalizationMethod = SignedXml.XmlDsigExcC14NTransformUrl
+        signer.SignedInfo.SignatureMethod = SignedXml.XmlDsigRSASHA1Url
+        Dim reference As New Reference("") With {.DigestMethod = SignedXml.XmlDsigSHA1Url}
+        reference.AddTransform(New XmlDsigEnvelopedSignatureTransform())
+        signer.AddReference(reference)
+        signer.KeyInfo.AddClause(New KeyInfoX509Data(certificate))
+        signer.ComputeSignature()
+        doc.DocumentElement.AppendChild(doc.ImportNode(signer.GetXml(), True))
+        Dim foreign = Path.Combine(_folder, "foreign.xml")
+        doc.Save(foreign)
+
+        Assert.Equal(Tuple.Create("Signature is INVALID.", 10), Validate(foreign))
+        Assert.Equal(Tuple.Create("Signature doesn't contain XAdES info.", 108), Upgrade(foreign))
+        Dim tampered = Write("tampered.xml", IO.File.ReadAllText(foreign).Replace("<amount>20</amount>", "<amount>21</amount>"))
+        Assert.Equal(Tuple.Create("Signature References validation failed.", 7), Validate(tampered))
+        Dim removed = Path.Combine(_folder, "removed.xml")
+        Dim result As String = Nothing
+        Dim code As Integer = -1
+        Assert.True(NewValidator().RemoveSignature(foreign, removed, result, code))
+        Assert.Equal(Tuple.Create("Signature removed.", 0), Tuple.Create(result, code))
+        Assert.DoesNotContain("Signature", IO.File.ReadAllText(removed))
     End Sub
 
 End Class

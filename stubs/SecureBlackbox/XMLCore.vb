@@ -2,6 +2,7 @@
 ' handing on to System.Xml. One wrapper object stands for each XmlNode, so wrappers compare with Is.
 Imports System.IO
 Imports System.Runtime.CompilerServices
+Imports System.Text.RegularExpressions
 Imports System.Xml
 
 Namespace SBXMLCore
@@ -98,7 +99,7 @@ Namespace SBXMLCore
             owner.Reload(New DtdResolver(dtd))
         End Sub
 
-        Private Class DtdResolver
+        Friend Class DtdResolver
             Inherits XmlResolver
 
             Private ReadOnly _dtd As String
@@ -138,7 +139,20 @@ Namespace SBXMLCore
                 stream.CopyTo(copy)
                 _source = copy.ToArray()
             End Using
-            Reload(Nothing)
+            Try
+                Reload(Nothing)
+            Catch ex As XmlException
+                ' The external DTD is not read here, and may declare the entities that the document uses:
+                ' each reference stays as it stands until ResolveExternalDTD. Without an external DTD, the
+                ' reference is refused as before.
+                Dim names = Regex.Matches(Text.Encoding.UTF8.GetString(_source), "&([\w.:-]+);").Cast(Of Match).Select(Function(m) m.Groups(1).Value)
+                Dim declarations = String.Concat(names.Except({"amp", "lt", "gt", "apos", "quot"}).Select(Function(name) "<!ENTITY " & name & " """">"))
+                Document.RemoveAll()
+                Using reader As New XmlTextReader(New MemoryStream(_source)) With {.DtdProcessing = DtdProcessing.Parse,
+                        .EntityHandling = EntityHandling.ExpandCharEntities, .XmlResolver = New TElXMLDOMDocumentType.DtdResolver(declarations)}
+                    Document.Load(reader)
+                End Using
+            End Try
         End Sub
 
         Friend Sub Reload(ByVal resolver As XmlResolver)

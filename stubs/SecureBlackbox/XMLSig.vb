@@ -1,5 +1,6 @@
 ' Stand-in for SecureBlackbox (stubs/SecureBlackbox): XML signatures (SBXMLSec, SBXMLSig), written
-' in the DOM of System.Xml and canonicalized with System.Security.Cryptography.Xml's C14N transform.
+' in the DOM of System.Xml; the algorithms that a signature names (canonicalization, signature,
+' digest) are System.Security.Cryptography.Xml's, found by their URIs through CryptoConfig.
 Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Security.Cryptography.Xml
@@ -31,7 +32,7 @@ Namespace SBXMLSec
         Public Property URIData As Byte()
 
         ' Read back from a signature: its transforms and digest.
-        Friend Property TransformAlgorithms As New List(Of String)
+        Friend Property Transforms As New List(Of XmlElement)
         Friend Property DigestAlgorithm As String
         Friend Property DigestValue As Byte()
 
@@ -73,18 +74,23 @@ Namespace SBXMLSig
             Return Sha256Uri
         End Function
 
-        Public Function Digest(ByVal algorithm As String, ByVal data As Byte()) As Byte()
-            Select Case algorithm
-                Case "http://www.w3.org/2000/09/xmldsig#sha1" : Return SHA1.Create().ComputeHash(data)
-                Case Sha256Uri : Return SHA256.Create().ComputeHash(data)
-                Case "http://www.w3.org/2001/04/xmlenc#sha512" : Return SHA512.Create().ComputeHash(data)
-                Case Else : Throw New NotSupportedException("Digest algorithm " & algorithm & " is not supported.")
-            End Select
+        ' The algorithm that the URI names, of the given kind (a hash, a signature description or a transform).
+        Public Function FromUri(Of T As Class)(ByVal uri As String) As T
+            Dim found = TryCast(CryptoConfig.CreateFromName(uri), T)
+            If found Is Nothing Then
+                Throw New NotSupportedException("Algorithm " & uri & " is not supported.")
+            End If
+            Return found
         End Function
 
-        ' Inclusive C14N of the element as it stands in its document (the namespaces in scope from its
-        ' ancestors included), leaving out the given signature element when one is given.
-        Public Function Canonicalize(ByVal element As XmlElement, Optional ByVal without As XmlElement = Nothing) As Byte()
+        Public Function Digest(ByVal algorithm As String, ByVal data As Byte()) As Byte()
+            Return FromUri(Of HashAlgorithm)(algorithm).ComputeHash(data)
+        End Function
+
+        ' The canonical octets of the element as it stands in its document (the namespaces in scope from
+        ' its ancestors included), leaving out the given signature element when one is given. The method
+        ' is a CanonicalizationMethod or Transform element (inclusive C14N when there is none).
+        Public Function Canonicalize(ByVal element As XmlElement, Optional ByVal without As XmlElement = Nothing, Optional ByVal method As XmlElement = Nothing) As Byte()
             Dim doc As New XmlDocument With {.PreserveWhitespace = True}
             Dim copy = DirectCast(doc.ImportNode(element, True), XmlElement)
             doc.AppendChild(copy)
@@ -106,7 +112,10 @@ Namespace SBXMLSig
                     End If
                 Next
             End If
-            Dim transform As New XmlDsigC14NTransform()
+            Dim transform = FromUri(Of Transform)(If(method?.GetAttribute("Algorithm"), C14N))
+            If method IsNot Nothing Then
+                transform.LoadInnerXml(method.ChildNodes)
+            End If
             transform.LoadInput(doc)
             Using output = DirectCast(transform.GetOutput(GetType(Stream)), Stream), bytes As New MemoryStream
                 output.CopyTo(bytes)
@@ -302,16 +311,13 @@ Namespace SBXMLSig
             If _signedInfo Is Nothing OrElse _signature.LocalName <> "Signature" Then
                 Throw New FormatException("The element is not an XML signature.")
             End If
-            If Child(_signedInfo, "CanonicalizationMethod").GetAttribute("Algorithm") <> C14N OrElse Child(_signedInfo, "SignatureMethod").GetAttribute("Algorithm") <> RsaSha256 Then
-                Throw New NotSupportedException("Only RSA-SHA256 signatures with canonical XML are supported.")
-            End If
             References.Clear()
             For Each element In _signedInfo.ChildNodes.OfType(Of XmlElement).Where(Function(e) e.LocalName = "Reference")
                 Dim ref As New SBXMLSec.TElXMLReference With {.URI = element.GetAttribute("URI"),
                     .DigestAlgorithm = Child(element, "DigestMethod").GetAttribute("Algorithm"),
                     .DigestValue = Convert.FromBase64String(Child(element, "DigestValue").InnerText)}
                 For Each transform In element.GetElementsByTagName("Transform", DsNs).Cast(Of XmlElement)
-                    ref.TransformAlgorithms.Add(transform.GetAttribute("Algorithm"))
+                    ref.Transforms.Add(transform)
                 Next
                 References.Add(ref)
             Next
@@ -333,12 +339,15 @@ Namespace SBXMLSig
             End If
         End Sub
 
-        ' Checks the signature value over the canonical SignedInfo with the key of KeyInfo.
+        ' Checks the signature value over the canonical SignedInfo with the key of KeyInfo, by the methods that SignedInfo names.
         Public Function ValidateSignature() As Boolean
             If KeyDataNeeded Then
                 Return False
             End If
-            Return SignerCertificate.Certificate.GetRSAPublicKey().VerifyData(Canonicalize(_signedInfo), _signatureValue, HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1)
+            Dim description = FromUri(Of SignatureDescription)(Child(_signedInfo, "SignatureMethod").GetAttribute("Algorithm"))
+            Dim hash = description.CreateDigest()
+            hash.ComputeHash(Canonicalize(_signedInfo, Nothing, Child(_signedInfo, "CanonicalizationMethod")))
+            Return description.CreateDeformatter(SignerCertificate.Certificate.GetRSAPublicKey()).VerifySignature(hash, _signatureValue)
         End Function
 
         ' Checks the digest of every reference, over what ReferenceHelper resolved where it did.
@@ -353,7 +362,8 @@ Namespace SBXMLSig
                     If node Is Nothing Then
                         Return False
                     End If
-                    data = Canonicalize(DirectCast(node, XmlElement), If(ref.TransformAlgorithms.Contains(Enveloped), _signature, Nothing))
+                    Dim envelopes = ref.Transforms.Any(Function(t) t.GetAttribute("Algorithm") = Enveloped)
+                    data = Canonicalize(DirectCast(node, XmlElement), If(envelopes, _signature, Nothing), ref.Transforms.LastOrDefault(Function(t) t.GetAttribute("Algorithm") <> Enveloped))
                 End If
                 If Not SBUtils.CompareContent(Digest(ref.DigestAlgorithm, data), ref.DigestValue) Then
                     Return False
