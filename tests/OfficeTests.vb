@@ -25,7 +25,7 @@ Public Class OfficeTests
     End Function
 
     Private Function Docx() As String
-        Return Zip("letter.docx", "[Content_Types].xml", String.Format(Types, "<Override PartName=""/word/document.xml"" ContentType=""application/vnd.openxmlformats-officedocument.wordprocessingml.document.main+xml""/>"),
+        Return Zip("letter.docx", "[Content_Types].xml", String.Format(Types, "<Default Extension=""xlsx"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet""/><Override PartName=""/word/document.xml"" ContentType=""application/vnd.openxmlformats-officedocument.wordprocessingml.document.main+xml""/>"),
             "_rels/.rels", String.Format(Rels, OfficeDocument, "word/document.xml"),
             "word/document.xml", "<w:document xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main""><w:body><w:p><w:r><w:t>Hello</w:t></w:r></w:p></w:body></w:document>")
     End Function
@@ -91,6 +91,18 @@ Public Class OfficeTests
         Next
         Assert.Contains("calcMode=""manual""", Read(Path.Combine(_folder, "signed-book.xlsx"), "xl/workbook.xml"))
         Assert.DoesNotContain("calcMode", Read(Path.Combine(_folder, "book.xlsx"), "xl/workbook.xml"))
+        Assert.Equal(Read(Path.Combine(_folder, "letter.docx"), "word/document.xml"), Read(Path.Combine(_folder, "signed-letter.docx"), "word/document.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub X2_X7_SigningASignedDocumentKeepsItsSignatureAndTheLastIsUpgraded()
+        Dim twiceDocx = Sign(SignTo(Docx(), Path.Combine(_folder, "once.docx"), withUnknownIssuer:=True))
+        Dim twiceOdt = Sign(SignTo(Odt(), Path.Combine(_folder, "once.odt"), withUnknownIssuer:=True))
+        Assert.Equal(Tuple.Create("Document contains more than 1 (one) signature.", 20), Validate(twiceDocx))
+        Assert.Equal(20, Validate(twiceOdt).Item2)
+        Assert.Equal(Tuple.Create("Signature upgraded to XADES-X-L.", 0), Upgrade(twiceDocx))
+        Assert.DoesNotContain("CertificateValues", Read(twiceDocx, "_xmlsignatures/sig1.xml"))
+        Assert.Contains("CertificateValues", Read(twiceDocx, "_xmlsignatures/sig2.xml"))
     End Sub
 
     <Fact>

@@ -126,7 +126,7 @@ Namespace SBOffice
                     Dim types = Encoding.UTF8.GetString(Entries("[Content_Types].xml"))
                     _DocumentFormat = If(types.Contains("fixeddocumentsequence"), SBOfficeCommon.TSBOfficeDocumentFormat.OpenXPS, SBOfficeCommon.TSBOfficeDocumentFormat.OpenXML)
                     If _DocumentFormat = SBOfficeCommon.TSBOfficeDocumentFormat.OpenXML Then
-                        ReadOpenXmlDocument(types)
+                        ReadOpenXmlDocument()
                     End If
                 ElseIf Entries.ContainsKey("mimetype") AndAlso Encoding.ASCII.GetString(Entries("mimetype")).StartsWith("application/vnd.oasis.opendocument") Then
                     _DocumentFormat = SBOfficeCommon.TSBOfficeDocumentFormat.OpenDocument
@@ -155,11 +155,11 @@ Namespace SBOffice
             Next
         End Sub
 
-        Private Sub ReadOpenXmlDocument(ByVal types As String)
+        ' The main part, and the document type from its content type (its Override, else the Default of its extension).
+        Private Sub ReadOpenXmlDocument()
             _OpenXmlDocument = New TElOfficeOpenXMLDocument
-            _OpenXmlDocument.DocumentType = If(types.Contains("spreadsheetml"), SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Spreadsheet,
-                If(types.Contains("wordprocessingml"), SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Document,
-                If(types.Contains("presentationml"), SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Presentation, SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Unknown)))
+            Dim typesDoc As New XmlDocument
+            typesDoc.Load(New MemoryStream(Entries("[Content_Types].xml")))
             Dim rels As Byte() = Nothing
             If Entries.TryGetValue("_rels/.rels", rels) Then
                 Dim doc As New XmlDocument
@@ -168,6 +168,12 @@ Namespace SBOffice
                     Dim target = relationship.GetAttribute("Target").TrimStart("/"c)
                     If relationship.GetAttribute("Type").EndsWith("/officeDocument") AndAlso Entries.ContainsKey(target) Then
                         _OpenXmlDocument.OfficeDocumentPart = New SBOfficePackage.TElOfficePackagePart(Me, target)
+                        Dim type = If(typesDoc.GetElementsByTagName("Override").OfType(Of XmlElement).FirstOrDefault(Function(o) String.Equals(o.GetAttribute("PartName").TrimStart("/"c), target, StringComparison.OrdinalIgnoreCase)),
+                            typesDoc.GetElementsByTagName("Default").OfType(Of XmlElement).FirstOrDefault(Function(d) String.Equals("." & d.GetAttribute("Extension"), Path.GetExtension(target), StringComparison.OrdinalIgnoreCase)))?.GetAttribute("ContentType")
+                        _OpenXmlDocument.DocumentType = If(type Is Nothing, SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Unknown,
+                            If(type.Contains("spreadsheetml") OrElse type.Contains("ms-excel"), SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Spreadsheet,
+                            If(type.Contains("wordprocessingml") OrElse type.Contains("ms-word"), SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Document,
+                            If(type.Contains("presentationml") OrElse type.Contains("ms-powerpoint"), SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Presentation, SBOfficeCommon.TSBOfficeOpenXMLDocumentType.Unknown))))
                     End If
                 Next
             End If
@@ -326,7 +332,7 @@ Namespace SBOfficeSecurity
         End Function
 
         ' Signs the added entries with the certificate and stores the signature under entryName, inside
-        ' the root element that wrapper names (or as the root itself).
+        ' the root element that wrapper names (or as the root itself), beside the signatures that it holds.
         Protected Sub SignEntries(ByVal certificate As SBX509.TElX509Certificate, ByVal entryName As String, Optional ByVal wrapper As String = Nothing)
             Dim signer As New SBXMLSig.TElXMLSigner With {.SignatureType = 2, .CanonicalizationMethod = 1, .SignatureMethod = 3, .IncludeKey = True,
                 .KeyData = New SBXMLSec.TElXMLKeyInfoX509Data(False) With {.Certificate = certificate}, .XAdESProcessor = XAdESProcessor}
@@ -335,7 +341,11 @@ Namespace SBOfficeSecurity
             Next
             Dim doc As New XmlDocument With {.PreserveWhitespace = True}
             Dim parent As XmlNode = doc
-            If wrapper IsNot Nothing Then
+            Dim existing = If(wrapper IsNot Nothing AndAlso Document.Entries.ContainsKey(entryName), Parse(Document.Entries(entryName)), Nothing)
+            If existing IsNot Nothing Then
+                doc = existing
+                parent = existing.DocumentElement
+            ElseIf wrapper IsNot Nothing Then
                 Dim root = doc.CreateElement(wrapper, "urn:oasis:names:tc:opendocument:xmlns:digitalsignature:1.0")
                 root.SetAttribute("xmlns", root.NamespaceURI)
                 parent = doc.AppendChild(root)
@@ -383,8 +393,6 @@ Namespace SBOfficeSecurity
     Public Class TElOfficeOpenXMLBaseSignatureHandler
         Inherits TElOfficeXAdESSignatureHandler
 
-        Private Const SignaturePart As String = "_xmlsignatures/sig1.xml"
-
         Public Sub AddDocument()
             SignedEntries.AddRange(ContentEntries())
         End Sub
@@ -395,13 +403,22 @@ Namespace SBOfficeSecurity
             End If
         End Sub
 
-        ' Signs the added parts; the signature part gets its origin, relationships and content types.
+        ' Signs the added parts into a new signature part (sig1.xml, sig2.xml, ...); the part gets its origin,
+        ' relationships and content types.
         Public Sub Sign(ByVal certificate As SBX509.TElX509Certificate, ByVal embedCertificate As TSBOfficeOpenXMLEmbedCertificate)
-            SignEntries(certificate, SignaturePart)
             Dim entries = Document.Entries
+            Dim number = 1
+            While entries.ContainsKey(SBOffice.TElOfficeDocument.SignatureStorage & "sig" & number & ".xml")
+                number += 1
+            End While
+            Dim signaturePart = SBOffice.TElOfficeDocument.SignatureStorage & "sig" & number & ".xml"
+            SignEntries(certificate, signaturePart)
             entries("_xmlsignatures/origin.sigs") = New Byte() {}
-            entries("_xmlsignatures/_rels/origin.sigs.rels") = Encoding.UTF8.GetBytes("<?xml version=""1.0"" encoding=""UTF-8""?><Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships"">" &
-                "<Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/package/2006/relationships/digital-signature/signature"" Target=""sig1.xml""/></Relationships>")
+            Dim originRels As Byte() = Nothing
+            Dim relationships = If(entries.TryGetValue("_xmlsignatures/_rels/origin.sigs.rels", originRels), Encoding.UTF8.GetString(originRels),
+                "<?xml version=""1.0"" encoding=""UTF-8""?><Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""></Relationships>")
+            entries("_xmlsignatures/_rels/origin.sigs.rels") = Encoding.UTF8.GetBytes(relationships.Replace("</Relationships>",
+                "<Relationship Id=""rId" & number & """ Type=""http://schemas.openxmlformats.org/package/2006/relationships/digital-signature/signature"" Target=""sig" & number & ".xml""/></Relationships>"))
             Dim rels = Encoding.UTF8.GetString(entries("_rels/.rels"))
             If Not rels.Contains("digital-signature/origin") Then
                 entries("_rels/.rels") = Encoding.UTF8.GetBytes(rels.Replace("</Relationships>",
@@ -409,10 +426,10 @@ Namespace SBOfficeSecurity
             End If
             Dim types = Encoding.UTF8.GetString(entries("[Content_Types].xml"))
             If Not types.Contains("digital-signature-origin") Then
-                entries("[Content_Types].xml") = Encoding.UTF8.GetBytes(types.Replace("</Types>",
-                    "<Default Extension=""sigs"" ContentType=""application/vnd.openxmlformats-package.digital-signature-origin""/>" &
-                    "<Override PartName=""/" & SignaturePart & """ ContentType=""application/vnd.openxmlformats-package.digital-signature-xmlsignature+xml""/></Types>"))
+                types = types.Replace("</Types>", "<Default Extension=""sigs"" ContentType=""application/vnd.openxmlformats-package.digital-signature-origin""/></Types>")
             End If
+            entries("[Content_Types].xml") = Encoding.UTF8.GetBytes(types.Replace("</Types>",
+                "<Override PartName=""/" & signaturePart & """ ContentType=""application/vnd.openxmlformats-package.digital-signature-xmlsignature+xml""/></Types>"))
         End Sub
 
         Public Function Validate() As TSBOfficeOpenXMLSignatureValidationStatus
