@@ -25,7 +25,7 @@ Friend Module BehindTheLicence
 
     Private ReadOnly _certificates As New Dictionary(Of Boolean, X509Certificate2)
 
-    Private Sub Run(command As String, arguments As String)
+    Sub Run(command As String, arguments As String)
         Using process = Diagnostics.Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
             process.StandardOutput.ReadToEnd()
             process.WaitForExit()

@@ -1,8 +1,10 @@
 ' Stand-in for SecureBlackbox (stubs/SecureBlackbox): PDF signing (SBPDF, SBPAdES, SBPDFSecurity).
 ' A signature is an incremental update: an invisible signature field (the only kind written) on the first page whose
 ' /Contents is a detached CMS (SignedCms) over the /ByteRange, signed with the handler's certificate.
-' It reads PDFs whose catalog and pages stand as plain objects with a cross-reference table or stream.
+' It reads objects that stand plain or in object streams, with a cross-reference table or stream; the
+' new field joins the form that the document has, and the update's trailer keeps /Info and /ID.
 Imports System.IO
+Imports System.IO.Compression
 Imports System.Security.Cryptography
 Imports System.Security.Cryptography.Pkcs
 Imports System.Text
@@ -57,13 +59,40 @@ Namespace SBPDF
             Return Signatures.Count - 1
         End Function
 
-        ' The dictionary text of the last definition of an object.
+        ' The dictionary (or array) text of the last definition of an object, plain or in an object stream.
         Private Function ObjectDictionary(ByVal number As Integer) As String
-            Dim found = Regex.Matches(_text, "(?<![0-9])" & number & "\s+0\s+obj\s*(<<.*?>>)\s*endobj", RegexOptions.Singleline)
-            If found.Count = 0 Then
+            Dim found = Regex.Matches(_text, "(?<![0-9])" & number & "\s+0\s+obj\s*(<<.*?>>|\[.*?\])\s*endobj", RegexOptions.Singleline)
+            If found.Count > 0 Then
+                Return found(found.Count - 1).Groups(1).Value
+            End If
+            Dim compressed = CompressedObject(number)
+            If compressed Is Nothing Then
                 Throw New InvalidDataException("Object " & number & " can't be read.")
             End If
-            Return found(found.Count - 1).Groups(1).Value
+            Return compressed
+        End Function
+
+        ' The text of an object in the last object stream (/Type /ObjStm, FlateDecode) that holds it, or Nothing.
+        Private Function CompressedObject(ByVal number As Integer) As String
+            For Each found In Regex.Matches(_text, "/Type\s*/ObjStm").Cast(Of Match).Reverse()
+                Dim dictionary = _text.Substring(_text.LastIndexOf("obj", found.Index), _text.IndexOf("stream", found.Index) - _text.LastIndexOf("obj", found.Index))
+                Dim start = _text.IndexOf("stream", found.Index) + 6
+                start += If(_text(start) = vbCr, 2, 1)
+                Dim content As String
+                Using data As New MemoryStream(_original, start + 2, _text.IndexOf("endstream", start) - start - 2),
+                        inflater As New DeflateStream(data, CompressionMode.Decompress), reader As New StreamReader(inflater, Latin1)
+                    content = reader.ReadToEnd()
+                End Using
+                Dim first = CInt(Regex.Match(dictionary, "/First\s+(\d+)").Groups(1).Value)
+                Dim header = content.Substring(0, first).Split(New Char() {" "c, vbCr, vbLf, vbTab}, StringSplitOptions.RemoveEmptyEntries).Select(Function(n) CInt(n)).ToArray()
+                For i = 0 To header.Length - 2 Step 2
+                    If header(i) = number Then
+                        Dim objectEnd = If(i + 3 < header.Length, first + header(i + 3), content.Length)
+                        Return content.Substring(first + header(i + 1), objectEnd - first - header(i + 1)).Trim()
+                    End If
+                Next
+            Next
+            Return Nothing
         End Function
 
         Private Shared Function Reference(ByVal dictionary As String, ByVal key As String) As Integer
@@ -87,29 +116,38 @@ Namespace SBPDF
             Dim startXref = CInt(Regex.Match(_text.Substring(_text.LastIndexOf("startxref")), "\d+").Value)
             Dim trailer = _text.Substring(startXref)
             trailer = If(trailer.StartsWith("xref"), trailer.Substring(trailer.IndexOf("trailer")), trailer)
+            trailer = trailer.Substring(0, trailer.IndexOf(If(trailer.StartsWith("trailer"), "startxref", "stream")))
             Dim size = CInt(Regex.Match(trailer, "/Size\s+(\d+)").Groups(1).Value)
             Dim root = Reference(trailer, "Root")
             Dim catalog = ObjectDictionary(root)
-            If catalog.Contains("/AcroForm") Then
-                Throw New NotSupportedException("Documents that already have a form are not supported.")
-            End If
             Dim page = Reference(ObjectDictionary(Reference(catalog, "Pages")), "Kids")
             While ObjectDictionary(page).Contains("/Kids")
                 page = Reference(ObjectDictionary(page), "Kids")
             End While
-            Dim pageDictionary = ObjectDictionary(page)
-            If Regex.IsMatch(pageDictionary, "/Annots\s+\d") Then
-                Throw New NotSupportedException("Pages whose annotations stand apart are not supported.")
-            End If
             Dim field = size + 1
-            pageDictionary = If(pageDictionary.Contains("/Annots"), Regex.Replace(pageDictionary, "/Annots\s*\[", "/Annots [" & field & " 0 R "),
-                WithEntry(pageDictionary, "/Annots [" & field & " 0 R]"))
-
             Dim objects As New SortedDictionary(Of Integer, String) From {
                 {size, "<< /Type /Sig " & signature.Handler.FilterNames & " /ByteRange [0 ########## ########## ##########] /Contents <" & New String("0"c, ContentsSize * 2) & "> /M (D:" & signature.SigningTime.ToUniversalTime().ToString("yyyyMMddHHmmss") & "+00'00') >>"},
-                {field, "<< /Type /Annot /Subtype /Widget /FT /Sig /T (Signature" & size & ") /V " & size & " 0 R /F 132 /Rect [0 0 0 0] /P " & page & " 0 R >>"},
-                {root, WithEntry(catalog, "/AcroForm << /Fields [" & field & " 0 R] /SigFlags 3 >>")},
-                {page, pageDictionary}}
+                {field, "<< /Type /Annot /Subtype /Widget /FT /Sig /T (Signature" & size & ") /V " & size & " 0 R /F 132 /Rect [0 0 0 0] /P " & page & " 0 R >>"}}
+
+            ' The field joins the page's annotations, inline or an array of their own, and the form's fields, in the
+            ' catalog or a dictionary of its own.
+            Dim pageDictionary = ObjectDictionary(page)
+            Dim annots = Regex.Match(pageDictionary, "/Annots\s+(\d+)\s+\d+\s+R")
+            If annots.Success Then
+                objects(CInt(annots.Groups(1).Value)) = "[" & field & " 0 R " & ObjectDictionary(CInt(annots.Groups(1).Value)).Substring(1)
+            Else
+                objects(page) = If(pageDictionary.Contains("/Annots"), Regex.Replace(pageDictionary, "/Annots\s*\[", "/Annots [" & field & " 0 R "),
+                    WithEntry(pageDictionary, "/Annots [" & field & " 0 R]"))
+            End If
+            Dim acroForm = Regex.Match(catalog, "/AcroForm\s+(\d+)\s+\d+\s+R")
+            Dim formNumber = If(acroForm.Success, CInt(acroForm.Groups(1).Value), root)
+            Dim form = ObjectDictionary(formNumber)
+            If form.Contains("/Fields") Then
+                form = Regex.Replace(form, "/Fields\s*\[([^\]]*)\]", "/Fields [$1 " & field & " 0 R]")
+                objects(formNumber) = If(form.Contains("/SigFlags"), form, Regex.Replace(form, "/Fields", "/SigFlags 3 /Fields"))
+            Else
+                objects(formNumber) = WithEntry(form, If(acroForm.Success, "/Fields [" & field & " 0 R] /SigFlags 3", "/AcroForm << /Fields [" & field & " 0 R] /SigFlags 3 >>"))
+            End If
             Dim update As New StringBuilder(vbLf)
             Dim offsets As New Dictionary(Of Integer, Integer)
             For Each item In objects
@@ -121,7 +159,8 @@ Namespace SBPDF
             For Each item In offsets
                 update.Append(item.Key & " 1" & vbLf & item.Value.ToString("D10") & " 00000 n" & vbCrLf)
             Next
-            update.Append("trailer" & vbLf & "<< /Size " & (size + 2) & " /Root " & root & " 0 R /Prev " & startXref & " >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+            Dim kept = String.Concat({"/Info\s+\d+\s+\d+\s+R", "/ID\s*\[[^\]]*\]"}.Select(Function(key) Regex.Match(trailer, key)).Where(Function(m) m.Success).Select(Function(m) " " & m.Value))
+            update.Append("trailer" & vbLf & "<< /Size " & (size + 2) & " /Root " & root & " 0 R" & kept & " /Prev " & startXref & " >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
 
             Dim text = update.ToString()
             Dim contentsStart = _original.Length + text.IndexOf("/Contents <") + 10
