@@ -23,7 +23,8 @@ Friend Module BehindTheLicence
         Return DirectCast(validator, Daldevik.Xades.IValidator)
     End Function
 
-    Private ReadOnly _certificates As New Dictionary(Of Boolean, X509Certificate2)
+    Private ReadOnly _certificates As New Dictionary(Of String, X509Certificate2)
+    Private ReadOnly _crls As New Dictionary(Of String, Byte()())
 
     Sub Run(command As String, arguments As String)
         Using process = Diagnostics.Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
@@ -36,20 +37,23 @@ Friend Module BehindTheLicence
     End Sub
 
     ' A certificate with its private key in the personal store, put there as a user does (openssl, certmgr):
-    ' self-signed, or issued by a certificate authority that the store doesn't hold. Mono reads back only
-    ' some keys from its store, so another key is made, a few times at most, until the store gives it back;
-    ' the certificate is the store's, with its private key.
-    Function TestCertificate(Optional withUnknownIssuer As Boolean = False) As X509Certificate2
+    ' self-signed, issued by a certificate authority that the store doesn't hold, or, with crlUrl, issued by one
+    ' that the user trusts (certmgr -add -c Trust) and naming crlUrl as its CRL distribution point. Mono reads
+    ' back only some keys from its store, so another key is made, a few times at most, until the store gives it
+    ' back; the certificate is the store's, with its private key.
+    Function TestCertificate(Optional withUnknownIssuer As Boolean = False, Optional crlUrl As String = Nothing) As X509Certificate2
+        Dim kind = If(crlUrl, withUnknownIssuer.ToString())
         Dim attempts = 0
-        While Not _certificates.ContainsKey(withUnknownIssuer)
+        While Not _certificates.ContainsKey(kind)
             attempts += 1
             Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
             Dim file = Function(name As String) Path.Combine(folder, name)
             Dim subject = "/CN=Daldevik Test Signer " & Path.GetFileName(folder)
-            If withUnknownIssuer Then
-                Run("openssl", String.Format("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""/CN=Unknown Test CA"" -keyout {0} -out {1}", file("ca.key"), file("ca.pem")))
+            If withUnknownIssuer OrElse crlUrl IsNot Nothing Then
+                Run("openssl", String.Format("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""/CN={0} Test CA {1}"" -keyout {2} -out {3}", If(crlUrl Is Nothing, "Unknown", "Trusted"), Path.GetFileName(folder), file("ca.key"), file("ca.pem")))
                 Run("openssl", String.Format("req -new -newkey rsa:2048 -nodes -subj ""{0}"" -keyout {1} -out {2}", subject, file("key.pem"), file("cert.csr")))
-                Run("openssl", String.Format("x509 -req -days 30 -in {0} -CA {1} -CAkey {2} -CAcreateserial -out {3}", file("cert.csr"), file("ca.pem"), file("ca.key"), file("cert.pem")))
+                IO.File.WriteAllText(file("ext.cnf"), If(crlUrl Is Nothing, "", "crlDistributionPoints=URI:" & crlUrl))
+                Run("openssl", String.Format("x509 -req -days 30 -in {0} -CA {1} -CAkey {2} -CAcreateserial -extfile {3} -out {4}", file("cert.csr"), file("ca.pem"), file("ca.key"), file("ext.cnf"), file("cert.pem")))
             Else
                 Run("openssl", String.Format("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""{0}"" -keyout {1} -out {2}", subject, file("key.pem"), file("cert.pem")))
             End If
@@ -57,15 +61,32 @@ Friend Module BehindTheLicence
             Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("cert.pem"), file("cert.cer")))
             Run("certmgr", "-importKey -c -p secret My " & file("cert.pfx"))
             Run("certmgr", "-add -c My " & file("cert.cer"))
+            If crlUrl IsNot Nothing Then
+                Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("ca.pem"), file("ca.cer")))
+                Run("certmgr", "-add -c Trust " & file("ca.cer"))
+                ' The authority's CRLs with openssl ca: one that lists nothing, then one that lists the certificate.
+                IO.File.WriteAllText(file("index.txt"), "")
+                IO.File.WriteAllText(file("ca.cnf"), "[ca]" & vbLf & "default_ca=test" & vbLf & "[test]" & vbLf & "database=" & file("index.txt") & vbLf & "default_md=sha256" & vbLf & "default_crl_days=30" & vbLf)
+                Dim ca = String.Format("ca -config {0} -keyfile {1} -cert {2} ", file("ca.cnf"), file("ca.key"), file("ca.pem"))
+                Run("openssl", ca & "-gencrl -out " & file("empty.crl"))
+                Run("openssl", ca & "-revoke " & file("cert.pem"))
+                Run("openssl", ca & "-gencrl -out " & file("revoked.crl"))
+                _crls(crlUrl) = {IO.File.ReadAllBytes(file("empty.crl")), IO.File.ReadAllBytes(file("revoked.crl"))}
+            End If
             Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
             store.Open(OpenFlags.ReadOnly)
             Dim stored = store.Certificates.Find(X509FindType.FindByThumbprint, New X509Certificate2(file("cert.cer")).Thumbprint, False)(0)
             store.Close()
             If attempts = 5 OrElse stored.HasPrivateKey Then
-                _certificates(withUnknownIssuer) = stored
+                _certificates(kind) = stored
             End If
         End While
-        Return _certificates(withUnknownIssuer)
+        Return _certificates(kind)
+    End Function
+
+    ' The CRL of the authority behind TestCertificate(crlUrl:=crlUrl), listing nothing or listing that certificate.
+    Function TestCrl(crlUrl As String, listingTheCertificate As Boolean) As Byte()
+        Return _crls(crlUrl)(If(listingTheCertificate, 1, 0))
     End Function
 
     ' Picks the certificate in the dialog that Signer shows, as a user does: selects its row and presses OK (or Cancel).
@@ -88,9 +109,9 @@ Friend Module BehindTheLicence
     End Sub
 
     ' Signs the source to the destination, picking the test certificate in the dialog, and checks Sign's answer.
-    Function SignTo(source As String, destination As String, Optional withUnknownIssuer As Boolean = False) As String
+    Function SignTo(source As String, destination As String, Optional withUnknownIssuer As Boolean = False, Optional crlUrl As String = Nothing) As String
         Dim result As String = Nothing
-        PickInDialog(TestCertificate(withUnknownIssuer))
+        PickInDialog(TestCertificate(withUnknownIssuer, crlUrl))
         Assert.True(NewSigner().Sign(source, destination, result), result)
         Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
         Return destination

@@ -115,6 +115,30 @@ Public Class XmlSigningTests
         End Using
     End Sub
 
+    ' A certificate that a trusted authority issued is checked against the CRL at its distribution point; an
+    ' upgrade keeps that CRL beside the file and in the signature, which then validates without the server.
+    <Fact>
+    Public Sub X4_X6_RevocationIsCheckedAgainstTheIssuersCrl()
+        Dim baseUrl As String = Nothing
+        Dim served As New Dictionary(Of String, Byte())
+        Dim destination As String
+        Using server = Serve(served, baseUrl)
+            destination = SignTo(Write("records.xml", Records), Path.Combine(_folder, "signed.xml"), crlUrl:=baseUrl & "ca.crl")
+            Dim answer = Validate(destination)
+            Assert.Equal(8, answer.Item2)
+            Assert.Contains("CRL not verified", answer.Item1)
+            served("/ca.crl") = TestCrl(baseUrl & "ca.crl", listingTheCertificate:=True)
+            answer = Validate(destination)
+            Assert.Equal(8, answer.Item2)
+            Assert.Contains("Revoked", answer.Item1)
+            served("/ca.crl") = TestCrl(baseUrl & "ca.crl", listingTheCertificate:=False)
+            Assert.Equal(Tuple.Create("Signature is valid.", 0), Validate(destination))
+            Assert.Equal(Tuple.Create("Signature upgraded to XADES-A.", 0), Upgrade(destination))
+            Assert.Equal(served("/ca.crl"), IO.File.ReadAllBytes(Directory.GetFiles(_folder, "crl-*.crl").Single()))
+        End Using
+        Assert.Equal(Tuple.Create("Signature is valid.", 0), Validate(destination))
+    End Sub
+
     ' An enveloped signature that another tool made: RSA-SHA1, exclusive C14N, SHA-1 digest, no XAdES.
     <Fact>
     Public Sub X4_X8_ForeignSignatureIsCheckedByTheAlgorithmsItNames()

@@ -1,5 +1,6 @@
 ' Stand-in for SecureBlackbox (stubs/SecureBlackbox): certificates, certificate storages, the
-' certificate validator, CRLs and OCSP responses, handing on to X509Certificate2, X509Store and X509Chain.
+' certificate validator, CRLs and OCSP responses, handing on to X509Certificate2, X509Store and X509Chain,
+' and to BouncyCastle for CRLs.
 Imports System.Security.Cryptography.X509Certificates
 
 Namespace SBX509
@@ -120,6 +121,12 @@ Namespace SBCRL
 
         Friend Property Data As Byte()
 
+        Friend ReadOnly Property Crl As Org.BouncyCastle.X509.X509Crl
+            Get
+                Return New Org.BouncyCastle.X509.X509CrlParser().ReadCrl(Data)
+            End Get
+        End Property
+
         Public Sub SaveToBuffer(ByRef buffer As Byte())
             buffer = Data
         End Sub
@@ -178,14 +185,15 @@ Namespace SBCertValidator
         rcpCheckBoth
     End Enum
 
-    ' Builds the chain with X509Chain from the certificate, the given storage and the known and trusted certificates.
+    ' Builds the chain with X509Chain from the certificate, the given storage and the known and trusted certificates,
+    ' and checks each certificate that a CA issued against a CRL of its issuer. OCSP is not checked.
     Public Class TElX509CertificateValidator
         Public Property OfflineMode As Boolean
         Public Property MandatoryRevocationCheck As Boolean
         Public Property RevocationCheckPreference As TSBX509RevocationCheckPreference
-        Public Property CheckCRL As Boolean
+        Public Property CheckCRL As Boolean = True
         Public Property MandatoryCRLCheck As Boolean
-        Public Property CheckOCSP As Boolean
+        Public Property CheckOCSP As Boolean = True
         Public Property MandatoryOCSPCheck As Boolean
         Public Property CheckValidityPeriodForTrusted As Boolean
         Public Property IgnoreCAKeyUsage As Boolean
@@ -225,8 +233,9 @@ Namespace SBCertValidator
             _knownCRLs.AddRange(storage.CRLs)
         End Sub
 
-        ' The chain that the last Validate built, the certificate first.
+        ' The chain that the last Validate built, the certificate first, and the CRLs that it used.
         Friend ReadOnly Property BuiltChain As New List(Of X509Certificate2)
+        Friend ReadOnly Property UsedCRLs As New List(Of SBCRL.TElCertificateRevocationList)
 
         Public Sub AddKnownOCSPResponses(ByVal response As SBOCSPClient.TElOCSPResponse)
             _knownOCSPResponses.Add(response)
@@ -248,6 +257,7 @@ Namespace SBCertValidator
                 reason = reason Or 8
             End If
             BuiltChain.Clear()
+            UsedCRLs.Clear()
             BuiltChain.Add(subject)
             If IsSelfIssued(subject) Then
                 Dim trusted = ImplicitlyTrustSelfSignedCertificates OrElse _trusted.Any(Function(c) c.RawData.SequenceEqual(subject.RawData))
@@ -273,7 +283,63 @@ Namespace SBCertValidator
             ElseIf Not _trusted.Any(Function(c) c.RawData.SequenceEqual(root.RawData)) AndAlso (IgnoreSystemTrust OrElse Not New X509Chain With {.ChainPolicy = New X509ChainPolicy With {.RevocationMode = X509RevocationMode.NoCheck}}.Build(subject)) Then
                 reason = reason Or 32
             End If
+            If CheckCRL Then
+                Dim parser As New Org.BouncyCastle.X509.X509CertificateParser()
+                Dim certificates = BuiltChain.Select(Function(c) parser.ReadCertificate(c.RawData)).ToList()
+                For i = 0 To certificates.Count - 1
+                    If IsSelfIssued(BuiltChain(i)) Then
+                        Continue For
+                    End If
+                    Dim crl = IssuerCRL(certificates(i), If(i + 1 < certificates.Count, certificates(i + 1), Nothing))
+                    If crl Is Nothing Then
+                        reason = reason Or If(MandatoryCRLCheck OrElse MandatoryRevocationCheck, 128, 0)
+                    Else
+                        UsedCRLs.Add(crl)
+                        reason = reason Or If(crl.Crl.IsRevoked(certificates(i)), 2, 0)
+                    End If
+                Next
+            End If
             validity = If(reason = 0, SBX509.TSBCertificateValidity.cvOk, SBX509.TSBCertificateValidity.cvInvalid)
         End Sub
+
+        ' A CRL of the certificate's issuer, signed by it: a known one, else (online) one from the certificate's
+        ' CRL distribution points; Nothing when none can be had.
+        Private Function IssuerCRL(ByVal certificate As Org.BouncyCastle.X509.X509Certificate, ByVal issuer As Org.BouncyCastle.X509.X509Certificate) As SBCRL.TElCertificateRevocationList
+            Dim candidates = _knownCRLs.AsEnumerable()
+            If Not OfflineMode Then
+                candidates = candidates.Concat(DistributionPoints(certificate).Select(AddressOf Download))
+            End If
+            Return candidates.FirstOrDefault(Function(crl)
+                                                 Try
+                                                     crl.Crl.Verify(issuer.GetPublicKey())
+                                                     Return crl.Crl.IssuerDN.Equivalent(certificate.IssuerDN)
+                                                 Catch ex As Exception
+                                                     Return False
+                                                 End Try
+                                             End Function)
+        End Function
+
+        ' The URIs of the certificate's CRL distribution points.
+        Private Shared Function DistributionPoints(ByVal certificate As Org.BouncyCastle.X509.X509Certificate) As IEnumerable(Of String)
+            Dim extension = certificate.GetExtensionValue(Org.BouncyCastle.Asn1.X509.X509Extensions.CrlDistributionPoints)
+            If extension Is Nothing Then
+                Return {}
+            End If
+            Return Org.BouncyCastle.Asn1.X509.CrlDistPoint.GetInstance(Org.BouncyCastle.Asn1.Asn1Object.FromByteArray(extension.GetOctets())).GetDistributionPoints() _
+                .Where(Function(p) p.DistributionPointName?.Type = Org.BouncyCastle.Asn1.X509.DistributionPointName.FullName) _
+                .SelectMany(Function(p) Org.BouncyCastle.Asn1.X509.GeneralNames.GetInstance(p.DistributionPointName.Name).GetNames()) _
+                .Where(Function(n) n.TagNo = Org.BouncyCastle.Asn1.X509.GeneralName.UniformResourceIdentifier).Select(Function(n) n.Name.ToString())
+        End Function
+
+        ' The CRL at the URL, over HTTP; Nothing when it can't be had.
+        Private Shared Function Download(ByVal url As String) As SBCRL.TElCertificateRevocationList
+            Using body As New IO.MemoryStream, client As New SBHTTPSClient.TElHTTPSClient With {.OutputStream = body}
+                Try
+                    Return If(client.Get(url) = 200, New SBCRL.TElCertificateRevocationList With {.Data = body.ToArray()}, Nothing)
+                Catch ex As Net.WebException
+                    Return Nothing
+                End Try
+            End Using
+        End Function
     End Class
 End Namespace

@@ -209,6 +209,7 @@ Namespace SBXMLAdESIntf
 
         Private _properties As XmlElement
         Private _verifier As SBXMLSig.TElXMLVerifier
+        Private _usedCRLs As New List(Of SBCRL.TElCertificateRevocationList)
 
         ' Reads the qualifying properties of a loaded signature, its validation data and time-stamps, and
         ' its form from what they hold.
@@ -344,6 +345,16 @@ Namespace SBXMLAdESIntf
             Return AddElement(parent, _properties.Prefix, localName, XadesNs, text)
         End Function
 
+        ' Writes the SHA-256 digest of the data into the element (a CertDigest or DigestAlgAndValue), and reads one back.
+        Private Shared Sub AddDigest(ByVal parent As XmlElement, ByVal data As Byte())
+            AddDs(parent, "DigestMethod").SetAttribute("Algorithm", Sha256Uri)
+            AddDs(parent, "DigestValue", Convert.ToBase64String(Digest(Sha256Uri, data)))
+        End Sub
+
+        Private Shared Function ReadDigest(Of T As {SBXMLAdES.TElXMLDigestRef, New})(ByVal digest As XmlElement) As T
+            Return New T With {.DigestAlgorithm = Child(digest, "DigestMethod").GetAttribute("Algorithm"), .DigestValue = Convert.FromBase64String(Child(digest, "DigestValue").InnerText)}
+        End Function
+
         Private Function AddTimestamp(ByVal tspClient As SBHTTPTSPClient.TElHTTPTSPClient, ByVal localName As String, ByVal form As Integer) As Integer
             Dim timestamp As XmlElement
             If localName = "ArchiveTimeStamp" Then
@@ -376,7 +387,7 @@ Namespace SBXMLAdESIntf
             Return If({"SignatureTimeStamp", "SigAndRefsTimeStamp", "ArchiveTimeStamp"}.All(AddressOf AllTimestampsVerify), TSBXAdESValidity.xsvValid, TSBXAdESValidity.xsvInvalid)
         End Function
 
-        ' Validates the signer's chain and adds references to its certificates and revocation data (XAdES-C).
+        ' Validates the signer's chain and adds references to its certificates and to the CRLs that it used (XAdES-C).
         Public Function AddValidationDataRefs() As TSBXAdESValidity
             Dim validator = If(CertificateValidator, New SBCertValidator.TElX509CertificateValidator)
             RaiseEvent OnBeforeCertificateValidate(Me, _verifier.SignerCertificate, validator)
@@ -396,11 +407,22 @@ Namespace SBXMLAdESIntf
                 If uri <> "" Then
                     cert.SetAttribute("URI", uri)
                 End If
-                Dim certDigest = AddProperty(cert, "CertDigest")
-                AddDs(certDigest, "DigestMethod").SetAttribute("Algorithm", Sha256Uri)
-                AddDs(certDigest, "DigestValue", Convert.ToBase64String(Digest(Sha256Uri, certificate.RawData)))
+                AddDigest(AddProperty(cert, "CertDigest"), certificate.RawData)
             Next
-            AddProperty(UnsignedSignatureProperties(), "CompleteRevocationRefs")
+            Dim revocationRefs = AddProperty(UnsignedSignatureProperties(), "CompleteRevocationRefs")
+            _usedCRLs = validator.UsedCRLs.ToList()
+            For Each crl In _usedCRLs
+                Dim uri = ""
+                RaiseEvent OnStoreCRL(Me, crl, uri)
+                Dim crlRef = AddProperty(If(Child(revocationRefs, "CRLRefs", XadesNs), AddProperty(revocationRefs, "CRLRefs")), "CRLRef")
+                AddDigest(AddProperty(crlRef, "DigestAlgAndValue"), crl.Data)
+                Dim identifier = AddProperty(crlRef, "CRLIdentifier")
+                If uri <> "" Then
+                    identifier.SetAttribute("URI", uri)
+                End If
+                AddProperty(identifier, "Issuer", crl.Crl.IssuerDN.ToString())
+                AddProperty(identifier, "IssueTime", crl.Crl.ThisUpdate.ToUniversalTime().ToString("yyyy-MM-dd'T'HH:mm:ss'Z'", CultureInfo.InvariantCulture))
+            Next
             XAdESForm = Math.Max(XAdESForm, 5)
             Return If(valid, TSBXAdESValidity.xsvValid, TSBXAdESValidity.xsvInvalid)
         End Function
@@ -410,15 +432,14 @@ Namespace SBXMLAdESIntf
             Return AddTimestamp(tspClient, "SigAndRefsTimeStamp", 6)
         End Function
 
-        ' Adds the referenced certificates themselves, got back through OnRetrieveCertificate or from KeyInfo (XAdES-X-L).
+        ' Adds the referenced certificates and CRLs themselves, got back through OnRetrieveCertificate and OnRetrieveCRL,
+        ' or from KeyInfo and the CRLs that the chain validation used (XAdES-X-L).
         Public Function AddValidationDataValues() As TSBXAdESValidity
             Dim known = DirectCast(_verifier.SignerKeyData, SBXMLSec.TElXMLKeyInfoX509Data).CertStorage
             Dim values = AddProperty(UnsignedSignatureProperties(), "CertificateValues")
             Dim result = TSBXAdESValidity.xsvValid
             For Each cert In Find("CompleteCertificateRefs").GetElementsByTagName("Cert", XadesNs).OfType(Of XmlElement)
-                Dim certDigest = Child(cert, "CertDigest", XadesNs)
-                Dim certId As New SBXMLAdES.TElXMLCertID With {.DigestAlgorithm = Child(certDigest, "DigestMethod").GetAttribute("Algorithm"),
-                    .DigestValue = Convert.FromBase64String(Child(certDigest, "DigestValue").InnerText)}
+                Dim certId = ReadDigest(Of SBXMLAdES.TElXMLCertID)(Child(cert, "CertDigest", XadesNs))
                 Dim certificate As SBX509.TElX509Certificate = Nothing
                 Dim release As Boolean
                 If cert.HasAttribute("URI") Then
@@ -433,7 +454,22 @@ Namespace SBXMLAdESIntf
                     AddProperty(values, "EncapsulatedX509Certificate", Convert.ToBase64String(certificate.CertificateBinary))
                 End If
             Next
-            AddProperty(UnsignedSignatureProperties(), "RevocationValues")
+            Dim revocationValues = AddProperty(UnsignedSignatureProperties(), "RevocationValues")
+            For Each ref In Find("CompleteRevocationRefs").GetElementsByTagName("CRLRef", XadesNs).OfType(Of XmlElement).ToList()
+                Dim crlRef = ReadDigest(Of SBXMLAdES.TElXMLCRLRef)(Child(ref, "DigestAlgAndValue", XadesNs))
+                Dim identifier = Child(ref, "CRLIdentifier", XadesNs)
+                Dim crl As SBCRL.TElCertificateRevocationList = Nothing
+                Dim release As Boolean
+                If identifier IsNot Nothing AndAlso identifier.HasAttribute("URI") Then
+                    RaiseEvent OnRetrieveCRL(Me, identifier.GetAttribute("URI"), crlRef, crl, release)
+                End If
+                crl = If(crl, _usedCRLs.FirstOrDefault(AddressOf crlRef.IsMatch))
+                If crl Is Nothing Then
+                    result = TSBXAdESValidity.xsvIncomplete
+                Else
+                    AddProperty(If(Child(revocationValues, "CRLValues", XadesNs), AddProperty(revocationValues, "CRLValues")), "EncapsulatedCRLValue", Convert.ToBase64String(crl.Data))
+                End If
+            Next
             XAdESForm = Math.Max(XAdESForm, 7)
             Return result
         End Function
