@@ -75,8 +75,9 @@ Namespace SBPDF
         ' The text of an object in the last object stream (/Type /ObjStm, FlateDecode) that holds it, or Nothing.
         Private Function CompressedObject(ByVal number As Integer) As String
             For Each found In Regex.Matches(_text, "/Type\s*/ObjStm").Cast(Of Match).Reverse()
-                Dim dictionary = _text.Substring(_text.LastIndexOf("obj", found.Index), _text.IndexOf("stream", found.Index) - _text.LastIndexOf("obj", found.Index))
-                Dim start = _text.IndexOf("stream", found.Index) + 6
+                Dim dictionaryStart = _text.LastIndexOf("obj", found.Index)
+                Dim dictionary = _text.Substring(dictionaryStart, _text.IndexOf("stream", found.Index) - dictionaryStart)
+                Dim start = dictionaryStart + dictionary.Length + 6
                 start += If(_text(start) = vbCr, 2, 1)
                 Dim content As String
                 Using data As New MemoryStream(_original, start + 2, _text.IndexOf("endstream", start) - start - 2),
