@@ -127,6 +127,12 @@ Namespace SBXMLAdESIntf
         Public Property IgnoreChainValidationErrors As Boolean
         Public Property QualifyingProperties As TElXAdESQualifyingProperties
 
+        ' Writes the SHA-256 digest of the data into the element (a CertDigest or DigestAlgAndValue).
+        Friend Shared Sub AddDigest(ByVal parent As XmlElement, ByVal data As Byte())
+            AddDs(parent, "DigestMethod").SetAttribute("Algorithm", Sha256Uri)
+            AddDs(parent, "DigestValue", Convert.ToBase64String(Digest(Sha256Uri, data)))
+        End Sub
+
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
@@ -161,9 +167,7 @@ Namespace SBXMLAdESIntf
             AddElement(signatureProperties, prefix, "SigningTime", XadesNs, SigningTime.ToString("yyyy-MM-dd'T'HH:mm:ss'Z'", CultureInfo.InvariantCulture))
             Dim certificate = SigningCertificates.Certificates(0).Certificate
             Dim cert = AddElement(AddElement(signatureProperties, prefix, "SigningCertificate", XadesNs), prefix, "Cert", XadesNs)
-            Dim certDigest = AddElement(cert, prefix, "CertDigest", XadesNs)
-            AddDs(certDigest, "DigestMethod").SetAttribute("Algorithm", Sha256Uri)
-            AddDs(certDigest, "DigestValue", Convert.ToBase64String(Digest(Sha256Uri, certificate.RawData)))
+            AddDigest(AddElement(cert, prefix, "CertDigest", XadesNs), certificate.RawData)
             Dim issuerSerial = AddElement(cert, prefix, "IssuerSerial", XadesNs)
             AddDs(issuerSerial, "X509IssuerName", certificate.Issuer)
             AddDs(issuerSerial, "X509SerialNumber", BigInteger.Parse("0" & certificate.SerialNumber, NumberStyles.HexNumber).ToString())
@@ -345,12 +349,7 @@ Namespace SBXMLAdESIntf
             Return AddElement(parent, _properties.Prefix, localName, XadesNs, text)
         End Function
 
-        ' Writes the SHA-256 digest of the data into the element (a CertDigest or DigestAlgAndValue), and reads one back.
-        Private Shared Sub AddDigest(ByVal parent As XmlElement, ByVal data As Byte())
-            AddDs(parent, "DigestMethod").SetAttribute("Algorithm", Sha256Uri)
-            AddDs(parent, "DigestValue", Convert.ToBase64String(Digest(Sha256Uri, data)))
-        End Sub
-
+        ' Reads back a digest that AddDigest wrote.
         Private Shared Function ReadDigest(Of T As {SBXMLAdES.TElXMLDigestRef, New})(ByVal digest As XmlElement) As T
             Return New T With {.DigestAlgorithm = Child(digest, "DigestMethod").GetAttribute("Algorithm"), .DigestValue = Convert.FromBase64String(Child(digest, "DigestValue").InnerText)}
         End Function
