@@ -37,12 +37,13 @@ Friend Module BehindTheLicence
     End Sub
 
     ' A certificate with its private key in the personal store, put there as a user does (openssl, certmgr):
-    ' self-signed, issued by a certificate authority that the store doesn't hold, or, with crlUrl, issued by one
+    ' self-signed (and trusted, certmgr -add -c Trust, unless trusted is False), issued by a certificate
+    ' authority that the store doesn't hold, or, with crlUrl, issued by one
     ' that the user trusts (certmgr -add -c Trust) and naming crlUrl as its CRL distribution point. Mono reads
     ' back only some keys from its store, so another key is made, a few times at most, until the store gives it
     ' back; the certificate is the store's, with its private key.
-    Function TestCertificate(Optional withUnknownIssuer As Boolean = False, Optional crlUrl As String = Nothing) As X509Certificate2
-        Dim kind = If(crlUrl, withUnknownIssuer.ToString())
+    Function TestCertificate(Optional withUnknownIssuer As Boolean = False, Optional crlUrl As String = Nothing, Optional trusted As Boolean = True) As X509Certificate2
+        Dim kind = If(crlUrl, withUnknownIssuer.ToString() & trusted.ToString())
         Dim attempts = 0
         While Not _certificates.ContainsKey(kind)
             attempts += 1
@@ -61,6 +62,9 @@ Friend Module BehindTheLicence
             Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("cert.pem"), file("cert.cer")))
             Run("certmgr", "-importKey -c -p secret My " & file("cert.pfx"))
             Run("certmgr", "-add -c My " & file("cert.cer"))
+            If trusted AndAlso Not withUnknownIssuer AndAlso crlUrl Is Nothing Then
+                Run("certmgr", "-add -c Trust " & file("cert.cer"))
+            End If
             If crlUrl IsNot Nothing Then
                 Run("openssl", String.Format("x509 -in {0} -outform der -out {1}", file("ca.pem"), file("ca.cer")))
                 Run("certmgr", "-add -c Trust " & file("ca.cer"))
@@ -109,9 +113,9 @@ Friend Module BehindTheLicence
     End Sub
 
     ' Signs the source to the destination, picking the test certificate in the dialog, and checks Sign's answer.
-    Function SignTo(source As String, destination As String, Optional withUnknownIssuer As Boolean = False, Optional crlUrl As String = Nothing) As String
+    Function SignTo(source As String, destination As String, Optional withUnknownIssuer As Boolean = False, Optional crlUrl As String = Nothing, Optional trusted As Boolean = True) As String
         Dim result As String = Nothing
-        PickInDialog(TestCertificate(withUnknownIssuer, crlUrl))
+        PickInDialog(TestCertificate(withUnknownIssuer, crlUrl, trusted))
         Assert.True(NewSigner().Sign(source, destination, result), result)
         Assert.Equal("You have successfully signed the document. The file was saved at " & destination, result)
         Return destination

@@ -69,6 +69,10 @@ Public Class XmlSigningTests
         doc.Save(forged)
         Assert.Equal(Tuple.Create("Failed to validate signature using a key from KeyInfo element.", 121), Validate(forged))
 
+        Dim untrusted = Validate(SignTo(Write("records.xml", Records), Path.Combine(_folder, "untrusted.xml"), trusted:=False))
+        Assert.Equal(8, untrusted.Item2)
+        Assert.Contains("Self-signed", untrusted.Item1)
+
         Assert.Equal(5, Validate(Write("plain.xml", Records)).Item2)
         Assert.Equal(Tuple.Create("File is corrupted. Please resubmit.", 22), Validate(Write("broken.xml", "not xml at all")))
     End Sub

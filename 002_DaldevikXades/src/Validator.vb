@@ -755,7 +755,7 @@ Public Class Validator
 
                         ' Step 3.1: Is certificate valid ?
 
-                        If s <> SBX509.TSBCertificateValidity.cvSelfSigned AndAlso s <> SBX509.TSBCertificateValidity.cvOk Then
+                        If s <> SBX509.TSBCertificateValidity.cvOk Then
                             result = "Certificate Validation failed: " & vbCrLf & SignerUtils.X509ValidityToString(s) & vbCrLf & SignerUtils.X509ReasonToString(validateReason)
                             errorCode = 8
                             Return False

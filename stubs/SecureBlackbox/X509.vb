@@ -245,6 +245,12 @@ Namespace SBCertValidator
             Return certificate.SubjectName.RawData.SequenceEqual(certificate.IssuerName.RawData)
         End Function
 
+        ' Whether the root is a trusted certificate, or (unless IgnoreSystemTrust) the system trusts the subject's chain.
+        Private Function IsTrusted(ByVal root As X509Certificate2, ByVal subject As X509Certificate2) As Boolean
+            Return _trusted.Any(Function(c) c.RawData.SequenceEqual(root.RawData)) OrElse
+                Not IgnoreSystemTrust AndAlso New X509Chain With {.ChainPolicy = New X509ChainPolicy With {.RevocationMode = X509RevocationMode.NoCheck}}.Build(subject)
+        End Function
+
         ' The validity at the given moment, and the reason bits of SignerUtils.X509ReasonToString.
         Public Sub Validate(ByVal certificate As SBX509.TElX509Certificate, ByVal additionalCertificates As SBCustomCertStorage.TElCustomCertStorage,
                             ByVal completeChainValidation As Boolean, ByVal resetCertificateCache As Boolean, ByVal validityMoment As Date,
@@ -260,7 +266,7 @@ Namespace SBCertValidator
             UsedCRLs.Clear()
             BuiltChain.Add(subject)
             If IsSelfIssued(subject) Then
-                Dim trusted = ImplicitlyTrustSelfSignedCertificates OrElse _trusted.Any(Function(c) c.RawData.SequenceEqual(subject.RawData))
+                Dim trusted = ImplicitlyTrustSelfSignedCertificates OrElse IsTrusted(subject, subject)
                 validity = If(reason <> 0, SBX509.TSBCertificateValidity.cvInvalid, If(trusted, SBX509.TSBCertificateValidity.cvOk, SBX509.TSBCertificateValidity.cvSelfSigned))
                 Return
             End If
@@ -280,7 +286,7 @@ Namespace SBCertValidator
             Dim root = chain.ChainElements(chain.ChainElements.Count - 1).Certificate
             If Not IsSelfIssued(root) Then
                 reason = reason Or 32
-            ElseIf Not _trusted.Any(Function(c) c.RawData.SequenceEqual(root.RawData)) AndAlso (IgnoreSystemTrust OrElse Not New X509Chain With {.ChainPolicy = New X509ChainPolicy With {.RevocationMode = X509RevocationMode.NoCheck}}.Build(subject)) Then
+            ElseIf Not IsTrusted(root, subject) Then
                 reason = reason Or 32
             End If
             If CheckCRL Then

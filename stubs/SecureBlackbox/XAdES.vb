@@ -394,7 +394,7 @@ Namespace SBXMLAdESIntf
             Dim validity As SBX509.TSBCertificateValidity
             Dim reason As Integer
             validator.Validate(_verifier.SignerCertificate, DirectCast(_verifier.SignerKeyData, SBXMLSec.TElXMLKeyInfoX509Data).CertStorage, True, False, Date.UtcNow, validity, reason)
-            Dim valid = validity = SBX509.TSBCertificateValidity.cvOk OrElse validity = SBX509.TSBCertificateValidity.cvSelfSigned
+            Dim valid = validity = SBX509.TSBCertificateValidity.cvOk
             If Not valid AndAlso Not IgnoreChainValidationErrors Then
                 Return TSBXAdESValidity.xsvInvalid
             End If
