@@ -127,6 +127,10 @@ Public Class OfficeTests
         Replace(unreadable, "_xmlsignatures/sig1.xml", "not a signature")
         Assert.Equal(Tuple.Create("Signature is INVALID (Invalid Signature Handler).", 19), Validate(unreadable))
 
+        Dim untrusted = Validate(SignTo(Docx(), Path.Combine(_folder, "untrusted.docx"), trusted:=False))
+        Assert.Equal(8, untrusted.Item2)
+        Assert.Contains("Self-signed", untrusted.Item1)
+
         Assert.Equal(Tuple.Create("Document is not signed.", 11), Validate(Docx()))
         File.WriteAllText(Path.Combine(_folder, "notes.docx"), "plain text")
         Assert.Equal(Tuple.Create("File is corrupted. Please resubmit.", 23), Validate(Path.Combine(_folder, "notes.docx")))

@@ -831,6 +831,9 @@ Public Class Validator
                         Dim validation = handler.Validate
 
                         If validation = SBOfficeSecurity.TSBOfficeOpenXMLSignatureValidationStatus.Valid Then
+                            If Not OfficeCertificateIsValid(signer, result, errorCode) Then
+                                Return False
+                            End If
                             result = "Signature is valid."
                             errorCode = 0
                             Return True
@@ -850,6 +853,9 @@ Public Class Validator
                         Dim validation = handler.Validate
 
                         If validation = SBOfficeSecurity.TSBOfficeBinarySignatureValidationStatus.Valid Then
+                            If Not OfficeCertificateIsValid(signer, result, errorCode) Then
+                                Return False
+                            End If
                             result = "Signature is valid."
                             errorCode = 0
                             Return True
@@ -865,6 +871,9 @@ Public Class Validator
                         Dim validation = handler.Validate
 
                         If validation = SBOfficeSecurity.TSBOfficeBinarySignatureValidationStatus.Valid Then
+                            If Not OfficeCertificateIsValid(signer, result, errorCode) Then
+                                Return False
+                            End If
                             result = "Signature is valid."
                             errorCode = 0
                             Return True
@@ -883,6 +892,9 @@ Public Class Validator
                         Dim validation = handler.Validate
 
                         If validation = SBOfficeSecurity.TSBOpenOfficeSignatureValidationStatus.Valid Then
+                            If Not OfficeCertificateIsValid(signer, result, errorCode) Then
+                                Return False
+                            End If
                             result = "Signature is valid."
                             errorCode = 0
                             Return True
@@ -922,6 +934,24 @@ Public Class Validator
             errorCode = 23
             Return False
         End Try
+    End Function
+
+
+    ' Validates the certificate of an Office signature whose integrity holds, as Step 3 of the XML validation does.
+    Private Function OfficeCertificateIsValid(ByVal signer As SBOffice.TElOfficeCustomSignatureHandler, ByRef result As String, ByRef errorCode As Integer) As Boolean
+        Dim s As SBX509.TSBCertificateValidity = SBX509.TSBCertificateValidity.cvInvalid
+        Dim validateReason As Integer = 0
+        Dim certificateValidator = New SBCertValidator.TElX509CertificateValidator With {.CheckCRL = True, .MandatoryCRLCheck = True, .CheckOCSP = False}
+
+        certificateValidator.Validate(signer.SignerCertificate, Nothing, True, False, DateTime.UtcNow, s, validateReason)
+
+        If s <> SBX509.TSBCertificateValidity.cvOk Then
+            result = "Certificate Validation failed: " & vbCrLf & SignerUtils.X509ValidityToString(s) & vbCrLf & SignerUtils.X509ReasonToString(validateReason)
+            errorCode = 8
+            Return False
+        End If
+
+        Return True
     End Function
 
 

@@ -55,6 +55,13 @@ End Namespace
 Namespace SBOffice
     Public MustInherit Class TElOfficeCustomSignatureHandler
         Friend Property Document As TElOfficeDocument
+
+        ' The certificate of a signature read back; the stand-in reads no legacy CryptoAPI signature.
+        Public Overridable ReadOnly Property SignerCertificate As SBX509.TElX509Certificate
+            Get
+                Return Nothing
+            End Get
+        End Property
     End Class
 
     ' A signature entry that can't be read, of each kind of document.
@@ -314,6 +321,12 @@ Namespace SBOfficeSecurity
         Private _entryName As String
         Private _signature As XmlElement
         Private _verifier As SBXMLSig.TElXMLVerifier
+
+        Public Overrides ReadOnly Property SignerCertificate As SBX509.TElX509Certificate
+            Get
+                Return _verifier?.SignerCertificate
+            End Get
+        End Property
 
         Friend Shared Function Parse(ByVal data As Byte()) As XmlDocument
             Dim doc As New XmlDocument With {.PreserveWhitespace = True}
