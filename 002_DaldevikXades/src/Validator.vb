@@ -769,7 +769,7 @@ Public Class Validator
                         xadesProcessor.ValidationMoment = validationDate
                         Dim y As SBXMLAdESIntf.TSBXAdESValidity = xadesProcessor.Validate(validate)
 
-                        If y = SBXMLAdESIntf.TSBXAdESValidity.xsvInvalid Then
+                        If y <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid Then
                             result = "Certificate Validation failed: " & vbCrLf & SignerUtils.XadEsValidityToString(y) & vbCrLf & SignerUtils.XadEsReasonsToString(validate)
                             errorCode = 9
                             Return False
