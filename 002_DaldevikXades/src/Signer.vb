@@ -227,11 +227,11 @@ Public Class Signer
                 Catch ex As Exception
                     result = "Error saving file: " + Chr(13) + Chr(10) + ex.Message
                     Return False
+                Finally
+                    If fStream IsNot Nothing Then
+                        fStream.Close()
+                    End If
                 End Try
-
-                If fStream IsNot Nothing Then
-                    fStream.Close()
-                End If
             End Using
 
             Return True

@@ -98,6 +98,9 @@ Public Class Validator
 
     Private Function UpgradeSignatureOffice(ByRef result As String, ByRef errorCode As Integer) As Boolean
 
+        Dim tspClient As SBHTTPTSPClient.TElHTTPTSPClient = Nothing
+        Dim httpClient As SBHTTPSClient.TElHTTPSClient = Nothing
+
         Try
             Using docSB As New SBOffice.TElOfficeDocument
 
@@ -171,8 +174,8 @@ Public Class Validator
                 AddHandler xadEsProcessor.OnRetrieveOCSPResponse, AddressOf XAdESVerifier_OnRetrieveOCSPResponse
 
                 ' Composing TSP client
-                Dim tspClient = New SBHTTPTSPClient.TElHTTPTSPClient()
-                Dim httpClient = New SBHTTPSClient.TElHTTPSClient()
+                tspClient = New SBHTTPTSPClient.TElHTTPTSPClient()
+                httpClient = New SBHTTPSClient.TElHTTPSClient()
                 tspClient.HTTPClient = httpClient
                 tspClient.URL = TimestampServer
 
@@ -219,11 +222,6 @@ Public Class Validator
                     Return False
                 End If
 
-                If tspClient IsNot Nothing Then
-                    tspClient.Dispose()
-                    httpClient.Dispose()
-                End If
-
                 If TypeOf signer Is SBOfficeSecurity.TElOfficeBinaryXMLSignatureHandler Then
                     DirectCast(signer, SBOfficeSecurity.TElOfficeBinaryXMLSignatureHandler).UpdateSignature()
                 ElseIf TypeOf signer Is SBOfficeSecurity.TElOfficeOpenXMLBaseSignatureHandler Then
@@ -249,6 +247,11 @@ Public Class Validator
             End If
 
             Return False
+        Finally
+            If tspClient IsNot Nothing Then
+                tspClient.Dispose()
+                httpClient.Dispose()
+            End If
         End Try
     End Function
 
@@ -536,6 +539,7 @@ Public Class Validator
             End If
         Catch ex As Exception
             result = "Signature validation failed: " & vbCrLf & ex.Message
+            errorCode = 100
             If ex.InnerException IsNot Nothing Then
                 result &= vbCrLf & ex.InnerException.Message
             End If
