@@ -8,7 +8,11 @@ Public Class XmlUpgradeTests
     <Fact>
     Public Sub X6_UpgradeAddsEachFormOnceAndStillValidates()
         Dim destination = Signed()
-        Assert.Equal(Tuple.Create("Signature upgraded to XADES-A.", 0), Upgrade(destination))
+        Dim current = Environment.CurrentDirectory
+        Environment.CurrentDirectory = _folder
+        Dim upgraded = Upgrade(Path.GetFileName(destination))
+        Environment.CurrentDirectory = current
+        Assert.Equal(Tuple.Create("Signature upgraded to XADES-A.", 0), upgraded)
 
         Dim doc As New XmlDocument With {.PreserveWhitespace = True}
         doc.Load(destination)

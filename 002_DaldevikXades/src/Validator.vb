@@ -74,7 +74,7 @@ Public Class Validator
     Public Function UpgradeSignature(ByVal srcFile As String, ByRef result As String, ByRef errorCode As Integer) As Boolean Implements IValidator.UpgradeSignature
         Try
 
-            _srcFile = srcFile
+            _srcFile = GetFullPath(srcFile)
 
             ' Check extension, in order to find out is it XML-based, OpenOffice or MS Office file format
             Dim ext As String = GetExtension(_srcFile)
