@@ -1,14 +1,6 @@
 Imports System.IO
 Imports System.IO.Path
 
-Imports SecureBlackbox
-Imports SecureBlackbox.Office
-Imports SecureBlackbox.XML
-Imports SecureBlackbox.XMLSecurity
-Imports SecureBlackbox.XAdES
-Imports SecureBlackbox.XMLSecurity.SBDSig
-Imports SecureBlackbox.X509
-
 
 Public Class Validator
     Implements IValidator
