@@ -268,7 +268,7 @@ Public Class Validator
                     fs = New FileStream(_srcFile, FileMode.Open, FileAccess.Read)
                     xmlDoc.LoadFromStream(fs, True, True)
                 Catch exc As Exception
-                    result = "Failed to load XML document: " & Constants.vbCrLf & exc.Message
+                    result = "Failed to load XML document: " & vbCrLf & exc.Message
                     errorCode = 106
                     Return False
                 Finally
@@ -301,7 +301,7 @@ Public Class Validator
                 Try
                     xmlVerifier.Load(TryCast(signatureElement, SBXMLCore.TElXMLDOMElement))
                 Catch exc As Exception
-                    result = "Failed to load signature: " & Constants.vbCrLf & exc.Message
+                    result = "Failed to load signature: " & vbCrLf & exc.Message
                     errorCode = 107
                     Return False
                 End Try
@@ -473,7 +473,7 @@ Public Class Validator
                     fs = New FileStream(_srcFile, FileMode.Create, FileAccess.ReadWrite)
                     xmlDoc.SaveToStream(fs)
                 Catch exc As Exception
-                    result = "Error saving file: " & Constants.vbCrLf & exc.Message
+                    result = "Error saving file: " & vbCrLf & exc.Message
                     errorCode = 119
                     Return False
                 Finally
@@ -590,7 +590,7 @@ Public Class Validator
                         xmlVerifier.Load(TryCast(signatureElement, SBXMLCore.TElXMLDOMElement))
 
                     Catch exc As Exception
-                        result = "Failed to load signature: " & Constants.vbCrLf & exc.Message
+                        result = "Failed to load signature: " & vbCrLf & exc.Message
                         errorCode = 120
                         Return False
                     End Try
@@ -993,7 +993,7 @@ Public Class Validator
                     fs = New FileStream(_srcFile, FileMode.Open, FileAccess.Read)
                     xmlDoc.LoadFromStream(fs, True, True)
                 Catch exc As Exception
-                    result = "Failed to load XML document: " & Constants.vbCrLf & exc.Message
+                    result = "Failed to load XML document: " & vbCrLf & exc.Message
                     errorCode = 124
                     Return False
                 Finally
@@ -1024,7 +1024,7 @@ Public Class Validator
                 Try
                     xmlVerifier.Load(TryCast(signatureElement, SBXMLCore.TElXMLDOMElement))
                 Catch exc As Exception
-                    result = "Failed to load signature: " & Constants.vbCrLf & exc.Message
+                    result = "Failed to load signature: " & vbCrLf & exc.Message
                     errorCode = 125
                     Return False
                 End Try
@@ -1037,7 +1037,7 @@ Public Class Validator
                     fs = New FileStream(_destFile, FileMode.Create, FileAccess.ReadWrite)
                     xmlDoc.SaveToStream(fs)
                 Catch exc As Exception
-                    result = "Error saving file: " & Constants.vbCrLf & exc.Message
+                    result = "Error saving file: " & vbCrLf & exc.Message
                     errorCode = 126
                     Return False
                 Finally
