@@ -180,19 +180,19 @@ Public Class Validator
                     Return False
                 End If
 
-                Dim validatis3 = xadEsProcessor.AddTimestampValidationData
+                Dim timestampValidation = xadEsProcessor.AddTimestampValidationData
 
 
-                If validatis3 <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadEsProcessor.IgnoreChainValidationErrors = False Then
+                If timestampValidation <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadEsProcessor.IgnoreChainValidationErrors = False Then
                     result = "Failed to add timestamp validation data."
                     errorCode = 102
                     Return False
                 End If
 
-                Dim validatis2 = xadEsProcessor.AddValidationDataRefs()
+                Dim refsValidation = xadEsProcessor.AddValidationDataRefs()
 
                 ' if the validation report is invalid, raise an error
-                If validatis2 <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadEsProcessor.IgnoreChainValidationErrors = False Then
+                If refsValidation <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadEsProcessor.IgnoreChainValidationErrors = False Then
                     result = "The certificate used for signing is not the correct one. Please choose the correct certificate when signing."
                     errorCode = 23
                     Return False
@@ -205,10 +205,10 @@ Public Class Validator
                     Return False
                 End If
 
-                Dim validatis = xadEsProcessor.AddValidationDataValues()
+                Dim valuesValidation = xadEsProcessor.AddValidationDataValues()
 
 
-                If validatis <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadEsProcessor.IgnoreChainValidationErrors = False Then
+                If valuesValidation <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadEsProcessor.IgnoreChainValidationErrors = False Then
                     errorCode = 105
                     result = "Failed to add validation data values."
                     Return False
@@ -371,9 +371,9 @@ Public Class Validator
                                 End If
 
                                 ' Incase of successful chain validation, add timestamp validation data
-                                Dim validation3 = xadesProcessor.AddTimestampValidationData
+                                Dim timestampValidation = xadesProcessor.AddTimestampValidationData
 
-                                If validation3 <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadesProcessor.IgnoreChainValidationErrors = False Then
+                                If timestampValidation <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid AndAlso xadesProcessor.IgnoreChainValidationErrors = False Then
                                     result = "Failed to add timestamp validation data. Signature is invalid."
                                     errorCode = 111
                                     Return False
@@ -654,7 +654,7 @@ Public Class Validator
                         validationDate = firstTimestamp.Time
                     End If
 
-                    Dim s As SBX509.TSBCertificateValidity = SBX509.TSBCertificateValidity.cvInvalid
+                    Dim certificateValidity As SBX509.TSBCertificateValidity = SBX509.TSBCertificateValidity.cvInvalid
 
 
                     Dim validateReason As Integer = 0
@@ -746,13 +746,13 @@ Public Class Validator
                         End If
 
 
-                        _certificateValidator.Validate(xmlVerifier.SignerCertificate, CType(xmlVerifier.SignerKeyData, SBXMLSec.TElXMLKeyInfoX509Data).CertStorage, True, False, validationDate, s, validateReason)
+                        _certificateValidator.Validate(xmlVerifier.SignerCertificate, CType(xmlVerifier.SignerKeyData, SBXMLSec.TElXMLKeyInfoX509Data).CertStorage, True, False, validationDate, certificateValidity, validateReason)
 
 
                         ' Step 3.1: Is certificate valid ?
 
-                        If s <> SBX509.TSBCertificateValidity.cvOk Then
-                            result = "Certificate Validation failed: " & vbCrLf & SignerUtils.X509ValidityToString(s) & vbCrLf & SignerUtils.X509ReasonToString(validateReason)
+                        If certificateValidity <> SBX509.TSBCertificateValidity.cvOk Then
+                            result = "Certificate Validation failed: " & vbCrLf & SignerUtils.X509ValidityToString(certificateValidity) & vbCrLf & SignerUtils.X509ReasonToString(validateReason)
                             errorCode = 8
                             Return False
                         End If
@@ -760,13 +760,13 @@ Public Class Validator
 
                         ' Step 4: Finally validate the XAdES signature itself at the validation moment.
 
-                        Dim validate As Integer = 0
+                        Dim xadesReasons As Integer = 0
 
                         xadesProcessor.ValidationMoment = validationDate
-                        Dim y As SBXMLAdESIntf.TSBXAdESValidity = xadesProcessor.Validate(validate)
+                        Dim xadesValidity As SBXMLAdESIntf.TSBXAdESValidity = xadesProcessor.Validate(xadesReasons)
 
-                        If y <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid Then
-                            result = "Certificate Validation failed: " & vbCrLf & SignerUtils.XadEsValidityToString(y) & vbCrLf & SignerUtils.XadEsReasonsToString(validate)
+                        If xadesValidity <> SBXMLAdESIntf.TSBXAdESValidity.xsvValid Then
+                            result = "Certificate Validation failed: " & vbCrLf & SignerUtils.XadEsValidityToString(xadesValidity) & vbCrLf & SignerUtils.XadEsReasonsToString(xadesReasons)
                             errorCode = 9
                             Return False
                         Else
@@ -935,14 +935,14 @@ Public Class Validator
 
     ' Validates the certificate of an Office signature whose integrity holds, as Step 3 of the XML validation does.
     Private Function OfficeCertificateIsValid(ByVal signer As SBOffice.TElOfficeCustomSignatureHandler, ByRef result As String, ByRef errorCode As Integer) As Boolean
-        Dim s As SBX509.TSBCertificateValidity = SBX509.TSBCertificateValidity.cvInvalid
+        Dim certificateValidity As SBX509.TSBCertificateValidity = SBX509.TSBCertificateValidity.cvInvalid
         Dim validateReason As Integer = 0
         Dim certificateValidator = New SBCertValidator.TElX509CertificateValidator With {.CheckCRL = True, .MandatoryCRLCheck = True, .CheckOCSP = False}
 
-        certificateValidator.Validate(signer.SignerCertificate, Nothing, True, False, DateTime.UtcNow, s, validateReason)
+        certificateValidator.Validate(signer.SignerCertificate, Nothing, True, False, DateTime.UtcNow, certificateValidity, validateReason)
 
-        If s <> SBX509.TSBCertificateValidity.cvOk Then
-            result = "Certificate Validation failed: " & vbCrLf & SignerUtils.X509ValidityToString(s) & vbCrLf & SignerUtils.X509ReasonToString(validateReason)
+        If certificateValidity <> SBX509.TSBCertificateValidity.cvOk Then
+            result = "Certificate Validation failed: " & vbCrLf & SignerUtils.X509ValidityToString(certificateValidity) & vbCrLf & SignerUtils.X509ReasonToString(validateReason)
             errorCode = 8
             Return False
         End If
