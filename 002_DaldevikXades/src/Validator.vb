@@ -252,7 +252,7 @@ Public Class Validator
 
 
         Dim httpClient As SBHTTPSClient.TElHTTPSClient = Nothing
-        Dim signatureElement As SBXMLCore.TElXMLDOMNode
+        Dim signatureElement As SBXMLCore.TElXMLDOMElement
 
         Dim xmlSignatures As SBXMLCore.TElXMLNodeSet = Nothing
         Dim xmlVerifier As SBXMLSig.TElXMLVerifier = Nothing
@@ -299,7 +299,7 @@ Public Class Validator
 
                 ' Load signature
                 Try
-                    xmlVerifier.Load(TryCast(signatureElement, SBXMLCore.TElXMLDOMElement))
+                    xmlVerifier.Load(signatureElement)
                 Catch exc As Exception
                     result = "Failed to load signature: " & vbCrLf & exc.Message
                     errorCode = 107
@@ -444,7 +444,7 @@ Public Class Validator
                                         Next
 
                                         If Not contains Then
-                                            Dim resolveHelper As New ReferenceHelper(CType(refitem, SBXMLSec.TElXMLReference))
+                                            Dim resolveHelper As New ReferenceHelper(refitem)
                                             resolveHelper.ResolveUriData(xmlDoc)
                                             resolveHelpers.Add(resolveHelper)
                                         End If
@@ -562,7 +562,7 @@ Public Class Validator
                 End Try
 
                 Dim xmlSignatures As SBXMLCore.TElXMLNodeSet = Nothing
-                Dim signatureElement As SBXMLCore.TElXMLDOMNode
+                Dim signatureElement As SBXMLCore.TElXMLDOMElement
                 Dim xmlVerifier = New SBXMLSig.TElXMLVerifier
                 Dim xadesProcessor = New SBXMLAdESIntf.TElXAdESVerifier
 
@@ -587,7 +587,7 @@ Public Class Validator
 
                     ' Loads xml file
                     Try
-                        xmlVerifier.Load(TryCast(signatureElement, SBXMLCore.TElXMLDOMElement))
+                        xmlVerifier.Load(signatureElement)
 
                     Catch exc As Exception
                         result = "Failed to load signature: " & vbCrLf & exc.Message
@@ -624,7 +624,7 @@ Public Class Validator
                         Next
 
                         If Not contains Then
-                            Dim resolveHelper As New ReferenceHelper(CType(refitem, SBXMLSec.TElXMLReference))
+                            Dim resolveHelper As New ReferenceHelper(refitem)
                             resolveHelper.ResolveUriData(xmlDoc)
                             resolveHelpers.Add(resolveHelper)
                         End If
@@ -980,7 +980,7 @@ Public Class Validator
 
     Private Function RemoveSignatureXml(ByRef result As String, ByRef errorCode As Integer) As Boolean
 
-        Dim signatureElement As SBXMLCore.TElXMLDOMNode
+        Dim signatureElement As SBXMLCore.TElXMLDOMElement
         Dim xmlSignatures As SBXMLCore.TElXMLNodeSet = Nothing
         Dim xmlVerifier As SBXMLSig.TElXMLVerifier = Nothing
 
@@ -1022,7 +1022,7 @@ Public Class Validator
 
                 ' Load Signature
                 Try
-                    xmlVerifier.Load(TryCast(signatureElement, SBXMLCore.TElXMLDOMElement))
+                    xmlVerifier.Load(signatureElement)
                 Catch exc As Exception
                     result = "Failed to load signature: " & vbCrLf & exc.Message
                     errorCode = 125
