@@ -345,11 +345,11 @@ Public Class Validator
                 xadesProcessor.OfflineMode = False
 
                 ' Checking current XAdES form
-                If 8 = xadesProcessor.XAdESForm Then
+                If xadesProcessor.XAdESForm = NewXadEsForm Then
                     ' If the form is XAdES-A, no new timestamp can be added
 
                     If tspClient IsNot Nothing Then
-                        result = String.Format("Can not add new timestamp to {0} form", SBXMLAdES.Unit.XAdESFormToString(8))
+                        result = String.Format("Can not add new timestamp to {0} form", SBXMLAdES.Unit.XAdESFormToString(NewXadEsForm))
                         errorCode = 109
                         Return False
                     End If
