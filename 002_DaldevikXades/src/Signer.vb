@@ -89,9 +89,9 @@ Public Class Signer
                 Return False
             End If
         Catch ex As Exception
-            result = "Error during signature creation: " + Chr(13) + Chr(10) + ex.Message
+            result = "Error during signature creation: " + vbCrLf + ex.Message
             If ex.InnerException IsNot Nothing Then
-                result += Chr(13) + Chr(10) + ex.InnerException.Message
+                result += vbCrLf + ex.InnerException.Message
             End If
             Return False
         End Try
@@ -120,7 +120,7 @@ Public Class Signer
                     fStream = New FileStream(_srcFile, FileMode.Open, FileAccess.Read)
                     doc.LoadFromStream(fStream, True, True)
                 Catch ex As Exception
-                    result = "Failed to load XML document: " + Chr(13) + Chr(10) + ex.Message
+                    result = "Failed to load XML document: " + vbCrLf + ex.Message
                     Return False
                 Finally
                     If fStream IsNot Nothing Then
@@ -214,7 +214,7 @@ Public Class Signer
                     sig.Save(XmlDocElement)
 
                 Catch ex As Exception
-                    result = "Failed to Sign document: " + Chr(13) + Chr(10) + ex.Message
+                    result = "Failed to Sign document: " + vbCrLf + ex.Message
                     Return False
                 End Try
 
@@ -225,7 +225,7 @@ Public Class Signer
                     fStream = New FileStream(_destFile, FileMode.Create, FileAccess.ReadWrite)
                     doc.SaveToStream(fStream)
                 Catch ex As Exception
-                    result = "Error saving file: " + Chr(13) + Chr(10) + ex.Message
+                    result = "Error saving file: " + vbCrLf + ex.Message
                     Return False
                 Finally
                     If fStream IsNot Nothing Then
@@ -238,7 +238,7 @@ Public Class Signer
         Catch ex As Exception
             result = "Error during signature creation: " + ex.Message
             If ex.InnerException IsNot Nothing Then
-                result += Chr(13) + Chr(10) + ex.InnerException.Message
+                result += vbCrLf + ex.InnerException.Message
             End If
             Return False
         End Try
@@ -360,7 +360,7 @@ Public Class Signer
         Catch ex As Exception
             result = "Error during signature creation: " + ex.Message
             If ex.InnerException IsNot Nothing Then
-                result += Chr(13) + Chr(10) + ex.InnerException.Message
+                result += vbCrLf + ex.InnerException.Message
             End If
             Return False
         End Try
@@ -426,7 +426,7 @@ Public Class Signer
         Catch ex As Exception
             result = "Error during signature creation: " + ex.Message
             If ex.InnerException IsNot Nothing Then
-                result += Chr(13) + Chr(10) + ex.InnerException.Message
+                result += vbCrLf + ex.InnerException.Message
             End If
             If srcStream IsNot Nothing Then
                 srcStream.Close()
@@ -529,9 +529,9 @@ Public Class Signer
     End Function
 
     Private Sub FormatElement(ByVal sender As Object, ByVal element As SBXMLCore.TElXMLDOMElement, ByVal level As Integer, ByVal path As String, ByRef startTagWhitespace As String, ByRef endTagWhitespace As String)
-        startTagWhitespace = Chr(10)
+        startTagWhitespace = vbLf
 
-        Dim tabString = New String(ChrW(9), level - 1)
+        Dim tabString = New String(ControlChars.Tab, level - 1)
         startTagWhitespace += tabString
 
         ' If XML tag has child elements, put the end tag on a new line, indent one tab more.
@@ -549,7 +549,7 @@ Public Class Signer
             End While
 
             If (hasChildElements) Then
-                endTagWhitespace = Chr(10) + tabString
+                endTagWhitespace = vbLf + tabString
             End If
         End If
     End Sub
@@ -569,7 +569,7 @@ Public Class Signer
                     End If
                 End While
 
-                Dim tabString = New String(ChrW(9), level - 2)
+                Dim tabString = New String(ControlChars.Tab, level - 2)
 
                 text = txt + tabString
             End If
