@@ -167,10 +167,10 @@ Public Class Signer
                     ' Alternatively you could create a ds:Object,
                     ' add an Id to it and sign it.
                     '
-                    If Not String.IsNullOrEmpty(SBXMLUtils.GetElementId(DirectCast(XmlDocElement, TElXmlDomElement))) Then
-                        ref.URI = "#" + SBXMLUtils.GetElementId(DirectCast(XmlDocElement, TElXmlDomElement))
+                    If Not String.IsNullOrEmpty(SBXMLUtils.GetElementId(XmlDocElement)) Then
+                        ref.URI = "#" + SBXMLUtils.GetElementId(XmlDocElement)
                     Else
-                        sig.EnvelopingObjectID = "id-" + SBRandom.SBRndGenerate(2147483647).ToString
+                        sig.EnvelopingObjectID = "id-" + SBRandom.SBRndGenerate(Integer.MaxValue).ToString
                         ref.URI = "#" + sig.EnvelopingObjectID
                     End If
 
