@@ -734,7 +734,6 @@ Public Class Validator
 
                         If xadesProcessor.QualifyingProperties.UnsignedProperties IsNot Nothing AndAlso _
                             xadesProcessor.QualifyingProperties.UnsignedProperties.UnsignedSignatureProperties.RevocationValues IsNot Nothing AndAlso _
-                            xadesProcessor.QualifyingProperties.UnsignedProperties.UnsignedSignatureProperties.RevocationValues.OCSPValues IsNot Nothing AndAlso _
                             xadesProcessor.QualifyingProperties.UnsignedProperties.UnsignedSignatureProperties.RevocationValues.OCSPValues IsNot Nothing Then
 
                             ' The CertificateValidator can use also the OCSP responses from a known OCSP responses store
