@@ -34,9 +34,9 @@ Public Class Validator
 
     Private Shared Function AssemblyResolve(ByVal sender As Object, ByVal e As ResolveEventArgs) As Reflection.Assembly
         Dim name = String.Format("Daldevik.Xades.{0}.dll", e.Name.Split(","c)(0))
-        Dim a = Reflection.Assembly.GetExecutingAssembly()
+        Dim executingAssembly = Reflection.Assembly.GetExecutingAssembly()
 
-        Using stream = a.GetManifestResourceStream(name)
+        Using stream = executingAssembly.GetManifestResourceStream(name)
             If stream Is Nothing Then
                 Return Nothing
             End If
