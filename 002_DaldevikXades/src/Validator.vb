@@ -356,10 +356,10 @@ Public Class Validator
                 End If
 
                 ' Iterate over XAdES Forms, upgrading the signature until it reaches the selected XAdES form
-                Dim i As Short = xadesProcessor.XAdESForm
+                Dim form As Short = xadesProcessor.XAdESForm
 
-                While i < NewXadEsForm
-                    Select Case i
+                While form < NewXadEsForm
+                    Select Case form
                         Case 1, 2, 3
                             If tspClient IsNot Nothing Then
                                 ' Add signature timestamp
@@ -379,7 +379,7 @@ Public Class Validator
                                     Return False
                                 End If
 
-                                i = 4
+                                form = 4
                             Else
                                 result = "Can not upgrade to XAdES-T form without signature timestamp."
                                 errorCode = 112
@@ -396,7 +396,7 @@ Public Class Validator
                                 Return False
                             End If
 
-                            i = 5
+                            form = 5
 
                         Case 5
                             If tspClient IsNot Nothing Then
@@ -408,7 +408,7 @@ Public Class Validator
                                     Return False
                                 End If
 
-                                i = 6
+                                form = 6
                             Else
                                 result = "Can not upgrade to XAdES-X form without RefsOnly or SigAndRefs timestamp."
                                 errorCode = 115
@@ -425,7 +425,7 @@ Public Class Validator
                                 Return False
                             End If
 
-                            i = 7
+                            form = 7
 
                         Case 7
                             If tspClient IsNot Nothing Then
@@ -459,7 +459,7 @@ Public Class Validator
                                     Return False
                                 End If
 
-                                i = 8
+                                form = 8
                             Else
                                 result = "Can not upgrade to XAdES-A form without Archive timestamp."
                                 errorCode = 118
